@@ -1,0 +1,10 @@
+using System.Runtime.CompilerServices;
+using System.Runtime.InteropServices;
+
+namespace MSComctlLib;
+
+/// <summary>
+/// Same arguments as MouseDown; raised while the pointer moves over the toolbar.
+/// </summary>
+[ComVisible(false)]
+public delegate void IToolbarEvents_MouseMoveEventHandler(short Button, short Shift, [ComAliasName("stdole.OLE_XPOS_PIXELS")] int x, [ComAliasName("stdole.OLE_YPOS_PIXELS")] int y);
