@@ -17,12 +17,13 @@ Public Class CalcPiService
     
     Public Sub New()
         MyBase.New
-        ' Set Url after construction to call another server.
+        ' This is the default endpoint. Set Url after construction to call another server.
         Me.Url = "http://localhost/calcpiwebservicevb/calcpiservice.asmx"
     End Sub
     
     <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/CalcPi", RequestNamespace:="http://tempuri.org/", ResponseNamespace:="http://tempuri.org/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
     Public Function CalcPi(ByVal digits As Integer) As String
+        ' The first element holds the String the service returns.
         ' "CalcPi" must match this method's name, because its attribute supplies the SOAP
         ' action and namespaces. BeginCalcPi uses it too, so renaming the method breaks every
         ' call.
@@ -35,8 +36,8 @@ Public Class CalcPiService
     End Function
     
     Public Function EndCalcPi(ByVal asyncResult As System.IAsyncResult) As String
-        ' Pass only the IAsyncResult that BeginCalcPi returned. A service fault raised by the
-        ' background call is thrown here, not in BeginCalcPi.
+        ' Pass only the IAsyncResult that BeginCalcPi returned. This waits if the call is still
+        ' running. A service fault raised by the background call is thrown here, not in BeginCalcPi.
         Dim results() As Object = Me.EndInvoke(asyncResult)
         Return CType(results(0),String)
     End Function
