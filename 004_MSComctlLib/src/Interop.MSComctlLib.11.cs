@@ -22,6 +22,16 @@ namespace MSComctlLib
     [ClassInterface(ClassInterfaceType.None)]
     public class ProgressBarClass : IProgressBar, ProgressBar, IProgressBarEvents_Event
     {
+        public virtual extern event IProgressBarEvents_OLEDragDropEventHandler OLEDragDrop;
+        public virtual extern event IProgressBarEvents_OLEDragOverEventHandler OLEDragOver;
+        public virtual extern event IProgressBarEvents_OLECompleteDragEventHandler OLECompleteDrag;
+        public virtual extern event IProgressBarEvents_OLESetDataEventHandler OLESetData;
+        public virtual extern event IProgressBarEvents_OLEGiveFeedbackEventHandler OLEGiveFeedback;
+        public virtual extern event IProgressBarEvents_OLEStartDragEventHandler OLEStartDrag;
+        public virtual extern event IProgressBarEvents_ClickEventHandler Click;
+        public virtual extern event IProgressBarEvents_MouseUpEventHandler MouseUp;
+        public virtual extern event IProgressBarEvents_MouseMoveEventHandler MouseMove;
+        public virtual extern event IProgressBarEvents_MouseDownEventHandler MouseDown;
         
         /// <summary>
         /// let_ methods are COM property-put-by-value setters (SpecialName); the picture crosses as
@@ -79,6 +89,21 @@ namespace MSComctlLib
     [ClassInterface(ClassInterfaceType.None)]
     public class SliderClass : ISlider, Slider, ISliderEvents_Event
     {
+        public virtual extern event ISliderEvents_OLEDragDropEventHandler OLEDragDrop;
+        public virtual extern event ISliderEvents_OLEDragOverEventHandler OLEDragOver;
+        public virtual extern event ISliderEvents_OLECompleteDragEventHandler OLECompleteDrag;
+        public virtual extern event ISliderEvents_OLESetDataEventHandler OLESetData;
+        public virtual extern event ISliderEvents_OLEGiveFeedbackEventHandler OLEGiveFeedback;
+        public virtual extern event ISliderEvents_OLEStartDragEventHandler OLEStartDrag;
+        public virtual extern event ISliderEvents_ChangeEventHandler Change;
+        public virtual extern event ISliderEvents_ScrollEventHandler Scroll;
+        public virtual extern event ISliderEvents_MouseUpEventHandler MouseUp;
+        public virtual extern event ISliderEvents_MouseMoveEventHandler MouseMove;
+        public virtual extern event ISliderEvents_MouseDownEventHandler MouseDown;
+        public virtual extern event ISliderEvents_KeyUpEventHandler KeyUp;
+        public virtual extern event ISliderEvents_KeyPressEventHandler KeyPress;
+        public virtual extern event ISliderEvents_KeyDownEventHandler KeyDown;
+        public virtual extern event ISliderEvents_ClickEventHandler Click;
         
         [SpecialName()]
         [DispId(12)]
@@ -120,6 +145,19 @@ namespace MSComctlLib
     [ClassInterface(ClassInterfaceType.None)]
     public class StatusBarClass : IStatusBar, StatusBar, IStatusBarEvents_Event
     {
+        public virtual extern event IStatusBarEvents_OLEDragDropEventHandler OLEDragDrop;
+        public virtual extern event IStatusBarEvents_OLEDragOverEventHandler OLEDragOver;
+        public virtual extern event IStatusBarEvents_OLECompleteDragEventHandler OLECompleteDrag;
+        public virtual extern event IStatusBarEvents_OLESetDataEventHandler OLESetData;
+        public virtual extern event IStatusBarEvents_OLEGiveFeedbackEventHandler OLEGiveFeedback;
+        public virtual extern event IStatusBarEvents_OLEStartDragEventHandler OLEStartDrag;
+        public virtual extern event IStatusBarEvents_DblClickEventHandler DblClick;
+        public virtual extern event IStatusBarEvents_ClickEventHandler Click;
+        public virtual extern event IStatusBarEvents_MouseUpEventHandler MouseUp;
+        public virtual extern event IStatusBarEvents_MouseMoveEventHandler MouseMove;
+        public virtual extern event IStatusBarEvents_MouseDownEventHandler MouseDown;
+        public virtual extern event IStatusBarEvents_PanelDblClickEventHandler PanelDblClick;
+        public virtual extern event IStatusBarEvents_PanelClickEventHandler PanelClick;
         
         [SpecialName()]
         [DispId(5)]
@@ -169,6 +207,20 @@ namespace MSComctlLib
     [ClassInterface(ClassInterfaceType.None)]
     public class TabStripClass : ITabStrip, TabStrip, ITabStripEvents_Event
     {
+        public virtual extern event ITabStripEvents_OLEDragDropEventHandler OLEDragDrop;
+        public virtual extern event ITabStripEvents_OLEDragOverEventHandler OLEDragOver;
+        public virtual extern event ITabStripEvents_OLECompleteDragEventHandler OLECompleteDrag;
+        public virtual extern event ITabStripEvents_OLESetDataEventHandler OLESetData;
+        public virtual extern event ITabStripEvents_OLEGiveFeedbackEventHandler OLEGiveFeedback;
+        public virtual extern event ITabStripEvents_OLEStartDragEventHandler OLEStartDrag;
+        public virtual extern event ITabStripEvents_BeforeClickEventHandler BeforeClick;
+        public virtual extern event ITabStripEvents_MouseUpEventHandler MouseUp;
+        public virtual extern event ITabStripEvents_MouseMoveEventHandler MouseMove;
+        public virtual extern event ITabStripEvents_MouseDownEventHandler MouseDown;
+        public virtual extern event ITabStripEvents_KeyUpEventHandler KeyUp;
+        public virtual extern event ITabStripEvents_KeyPressEventHandler KeyPress;
+        public virtual extern event ITabStripEvents_KeyDownEventHandler KeyDown;
+        public virtual extern event ITabStripEvents_ClickEventHandler Click;
         
         [SpecialName()]
         [DispId(5)]
@@ -309,6 +361,21 @@ namespace MSComctlLib
     [ClassInterface(ClassInterfaceType.None)]
     public class ToolbarClass : IToolbar, Toolbar, IToolbarEvents_Event
     {
+        public virtual extern event IToolbarEvents_ButtonDropDownEventHandler ButtonDropDown;
+        public virtual extern event IToolbarEvents_ButtonMenuClickEventHandler ButtonMenuClick;
+        public virtual extern event IToolbarEvents_OLEDragDropEventHandler OLEDragDrop;
+        public virtual extern event IToolbarEvents_OLEDragOverEventHandler OLEDragOver;
+        public virtual extern event IToolbarEvents_OLECompleteDragEventHandler OLECompleteDrag;
+        public virtual extern event IToolbarEvents_OLESetDataEventHandler OLESetData;
+        public virtual extern event IToolbarEvents_OLEGiveFeedbackEventHandler OLEGiveFeedback;
+        public virtual extern event IToolbarEvents_OLEStartDragEventHandler OLEStartDrag;
+        public virtual extern event IToolbarEvents_DblClickEventHandler DblClick;
+        public virtual extern event IToolbarEvents_MouseUpEventHandler MouseUp;
+        public virtual extern event IToolbarEvents_MouseMoveEventHandler MouseMove;
+        public virtual extern event IToolbarEvents_MouseDownEventHandler MouseDown;
+        public virtual extern event IToolbarEvents_ClickEventHandler Click;
+        public virtual extern event IToolbarEvents_ChangeEventHandler Change;
+        public virtual extern event IToolbarEvents_ButtonClickEventHandler ButtonClick;
         
         [SpecialName()]
         [DispId(4)]
@@ -433,6 +500,26 @@ namespace MSComctlLib
     [ClassInterface(ClassInterfaceType.None)]
     public class TreeViewClass : ITreeView, TreeView, ITreeViewEvents_Event
     {
+        public virtual extern event ITreeViewEvents_OLEDragDropEventHandler OLEDragDrop;
+        public virtual extern event ITreeViewEvents_OLEDragOverEventHandler OLEDragOver;
+        public virtual extern event ITreeViewEvents_OLECompleteDragEventHandler OLECompleteDrag;
+        public virtual extern event ITreeViewEvents_OLESetDataEventHandler OLESetData;
+        public virtual extern event ITreeViewEvents_OLEGiveFeedbackEventHandler OLEGiveFeedback;
+        public virtual extern event ITreeViewEvents_OLEStartDragEventHandler OLEStartDrag;
+        public virtual extern event ITreeViewEvents_NodeCheckEventHandler NodeCheck;
+        public virtual extern event ITreeViewEvents_DblClickEventHandler DblClick;
+        public virtual extern event ITreeViewEvents_ClickEventHandler Click;
+        public virtual extern event ITreeViewEvents_MouseUpEventHandler MouseUp;
+        public virtual extern event ITreeViewEvents_MouseMoveEventHandler MouseMove;
+        public virtual extern event ITreeViewEvents_MouseDownEventHandler MouseDown;
+        public virtual extern event ITreeViewEvents_KeyPressEventHandler KeyPress;
+        public virtual extern event ITreeViewEvents_KeyUpEventHandler KeyUp;
+        public virtual extern event ITreeViewEvents_KeyDownEventHandler KeyDown;
+        public virtual extern event ITreeViewEvents_NodeClickEventHandler NodeClick;
+        public virtual extern event ITreeViewEvents_ExpandEventHandler Expand;
+        public virtual extern event ITreeViewEvents_CollapseEventHandler Collapse;
+        public virtual extern event ITreeViewEvents_AfterLabelEditEventHandler AfterLabelEdit;
+        public virtual extern event ITreeViewEvents_BeforeLabelEditEventHandler BeforeLabelEdit;
         
         [TypeLibFunc(TypeLibFuncFlags.FNonBrowsable)]
         [SpecialName()]

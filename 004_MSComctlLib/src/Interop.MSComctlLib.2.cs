@@ -150,7 +150,7 @@ namespace MSComctlLib {
     /// connection point, and each remove unadvises one. The connection point is looked up only when
     /// the first handler is added.
     /// </summary>
-    internal sealed class ISliderEvents_EventProvider : MSComctlLib.ISliderEvents_Event, System.IDisposable {
+    internal sealed partial class ISliderEvents_EventProvider : MSComctlLib.ISliderEvents_Event, System.IDisposable {
 
         /// <summary>
         /// Set once by the constructor. Init uses it each time the connection point has to be found

@@ -289,6 +289,18 @@ namespace MSComctlLib
     [System.Runtime.InteropServices.ComImport()]
     public class ImageComboClass : ImageCombo, DImageComboEvents_Event, IImageCombo
     {
+        public virtual extern event DImageComboEvents_OLEDragDropEventHandler OLEDragDrop;
+        public virtual extern event DImageComboEvents_OLEDragOverEventHandler OLEDragOver;
+        public virtual extern event DImageComboEvents_OLECompleteDragEventHandler OLECompleteDrag;
+        public virtual extern event DImageComboEvents_OLESetDataEventHandler OLESetData;
+        public virtual extern event DImageComboEvents_OLEGiveFeedbackEventHandler OLEGiveFeedback;
+        public virtual extern event DImageComboEvents_OLEStartDragEventHandler OLEStartDrag;
+        public virtual extern event DImageComboEvents_KeyPressEventHandler KeyPress;
+        public virtual extern event DImageComboEvents_KeyUpEventHandler KeyUp;
+        public virtual extern event DImageComboEvents_KeyDownEventHandler KeyDown;
+        public virtual extern event DImageComboEvents_ClickEventHandler Click;
+        public virtual extern event DImageComboEvents_DropdownEventHandler Dropdown;
+        public virtual extern event DImageComboEvents_ChangeEventHandler Change;
         
         /// <summary>
         /// `let_` with SpecialName is the property-put-by-value accessor. It sits beside the

@@ -24,6 +24,25 @@ namespace MSComctlLib
     [ComImport, ClassInterface((short) 0), Guid("BDD1F04B-858B-11D1-B16A-00C0F0283628"), TypeLibType((short) 38), ComSourceInterfaces("MSComctlLib.ListViewEvents\0\0")]
     public class ListViewClass : IListView, ListView, ListViewEvents_Event
     {
+        public virtual extern event ListViewEvents_ItemCheckEventHandler ItemCheck;
+        public virtual extern event ListViewEvents_OLEDragDropEventHandler OLEDragDrop;
+        public virtual extern event ListViewEvents_OLEDragOverEventHandler OLEDragOver;
+        public virtual extern event ListViewEvents_OLECompleteDragEventHandler OLECompleteDrag;
+        public virtual extern event ListViewEvents_OLESetDataEventHandler OLESetData;
+        public virtual extern event ListViewEvents_OLEGiveFeedbackEventHandler OLEGiveFeedback;
+        public virtual extern event ListViewEvents_OLEStartDragEventHandler OLEStartDrag;
+        public virtual extern event ListViewEvents_DblClickEventHandler DblClick;
+        public virtual extern event ListViewEvents_ClickEventHandler Click;
+        public virtual extern event ListViewEvents_MouseUpEventHandler MouseUp;
+        public virtual extern event ListViewEvents_MouseMoveEventHandler MouseMove;
+        public virtual extern event ListViewEvents_MouseDownEventHandler MouseDown;
+        public virtual extern event ListViewEvents_KeyPressEventHandler KeyPress;
+        public virtual extern event ListViewEvents_KeyUpEventHandler KeyUp;
+        public virtual extern event ListViewEvents_KeyDownEventHandler KeyDown;
+        public virtual extern event ListViewEvents_ItemClickEventHandler ItemClick;
+        public virtual extern event ListViewEvents_ColumnClickEventHandler ColumnClick;
+        public virtual extern event ListViewEvents_AfterLabelEditEventHandler AfterLabelEdit;
+        public virtual extern event ListViewEvents_BeforeLabelEditEventHandler BeforeLabelEdit;
         [DispId(1552), MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern void OLEDrag();
         /// <summary>

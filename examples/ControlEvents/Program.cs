@@ -1,0 +1,39 @@
+// Start of the C# interop libraries: a control's events reach .NET handlers through the interop event
+// providers, joined as the runtime joins them, on the stand-in control of stubs/ConnectionPoints.
+using System;
+using System.Reflection;
+using System.Runtime.InteropServices;
+using ConnectionPoints;
+
+static class Program
+{
+    static void Main()
+    {
+        var control = new StandInControl();
+
+        // Common controls: a progress bar's MouseDown.
+        var progressBar = Provider<MSComctlLib.IProgressBarEvents_Event>(control);
+        MSComctlLib.IProgressBarEvents_MouseDownEventHandler onMouseDown =
+            (button, shift, x, y) => Console.WriteLine($"ProgressBar MouseDown: Button={button} Shift={shift} x={x} y={y}");
+        progressBar.MouseDown += onMouseDown;
+        Fire<MSComctlLib.IProgressBarEvents>(control, sink => sink.MouseDown(1, 4, 30, 40));
+        progressBar.MouseDown -= onMouseDown;
+        Console.WriteLine($"ProgressBar connections after the handler is removed: {control.Sinks(typeof(MSComctlLib.IProgressBarEvents).GUID).Count}");
+        ((IDisposable)progressBar).Dispose();
+    }
+
+    // What the runtime does on the first handler for an X_Event interface: its ComEventInterface attribute
+    // names the provider, which is made on the control object.
+    static T Provider<T>(object control)
+    {
+        var join = (ComEventInterfaceAttribute)Attribute.GetCustomAttribute(typeof(T), typeof(ComEventInterfaceAttribute));
+        return (T)Activator.CreateInstance(join.EventProvider, BindingFlags.Instance | BindingFlags.Public | BindingFlags.NonPublic, null, new[] { control }, null);
+    }
+
+    // What the control does when an event happens: it calls each sink advised on the source interface.
+    static void Fire<TSource>(StandInControl control, Action<TSource> raise)
+    {
+        foreach (TSource sink in control.Sinks(typeof(TSource).GUID).Values)
+            raise(sink);
+    }
+}
