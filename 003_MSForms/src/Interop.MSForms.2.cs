@@ -7,7 +7,7 @@ namespace MSForms {
     /// handler that is added gets its own sink helper and its own Advise cookie on one shared
     /// connection point. The helper list is what remove walks to find the cookie for Unadvise.
     /// </summary>
-    internal sealed class MultiPageEvents_EventProvider
+    internal sealed partial class MultiPageEvents_EventProvider
             : MultiPageEvents_Event, System.IDisposable
     {
 

@@ -2,6 +2,31 @@ namespace MSForms
 {
     using System.Runtime.InteropServices;
 
+    // Named by the interop files, which use none of their values.
+    public enum fmAction
+    {
+    }
+
+    public enum fmAlignment
+    {
+    }
+
+    public enum fmBackStyle
+    {
+    }
+
+    public enum fmBorderStyle
+    {
+    }
+
+    public enum fmButtonEffect
+    {
+    }
+
+    public enum fmDisplayStyle
+    {
+    }
+
     /// <summary>
     /// Each enum's numeric values are what cross the COM boundary, so members must never be
     /// reordered or inserted before existing ones; implicit values follow declaration order

@@ -20,6 +20,16 @@ static class Program
         progressBar.MouseDown -= onMouseDown;
         Console.WriteLine($"ProgressBar connections after the handler is removed: {control.Sinks(typeof(MSComctlLib.IProgressBarEvents).GUID).Count}");
         ((IDisposable)progressBar).Dispose();
+
+        // Forms 2.0: a check box's MouseUp.
+        var checkBox = Provider<MSForms.MdcCheckBoxEvents_Event>(control);
+        MSForms.MdcCheckBoxEvents_MouseUpEventHandler onMouseUp =
+            (button, shift, x, y) => Console.WriteLine($"CheckBox MouseUp: Button={button} Shift={shift} X={x} Y={y}");
+        checkBox.MouseUp += onMouseUp;
+        Fire<MSForms.MdcCheckBoxEvents>(control, sink => sink.MouseUp(2, 1, 12.5f, 7.25f));
+        checkBox.MouseUp -= onMouseUp;
+        Console.WriteLine($"CheckBox connections after the handler is removed: {control.Sinks(typeof(MSForms.MdcCheckBoxEvents).GUID).Count}");
+        ((IDisposable)checkBox).Dispose();
     }
 
     // What the runtime does on the first handler for an X_Event interface: its ComEventInterface attribute

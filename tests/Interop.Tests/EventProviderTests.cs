@@ -12,7 +12,7 @@ using Xunit;
 public class EventProviderTests
 {
     public static IEnumerable<object[]> EventInterfaces() =>
-        new[] { typeof(MSComctlLib.IProgressBarEvents_Event).Assembly }
+        new[] { typeof(MSForms.MdcCheckBoxEvents_Event).Assembly, typeof(MSComctlLib.IProgressBarEvents_Event).Assembly }
             .SelectMany(a => a.GetExportedTypes())
             .Where(t => t.IsInterface && t.IsDefined(typeof(ComEventInterfaceAttribute), false))
             .OrderBy(t => t.FullName)
@@ -66,7 +66,7 @@ public class EventProviderTests
     {
         if (type.IsByRef) type = type.GetElementType();
         if (type == typeof(string)) return "text" + position;
-        if (type.IsEnum) { Array values = Enum.GetValues(type); return values.GetValue(position % values.Length); }
+        if (type.IsEnum) { Array values = Enum.GetValues(type); return values.Length == 0 ? Enum.ToObject(type, position) : values.GetValue(position % values.Length); }
         if (type == typeof(bool)) return position % 2 == 0;
         if (type.IsPrimitive) return Convert.ChangeType(position + 2, type);
         if (type == typeof(object)) return "object" + position;
