@@ -433,7 +433,7 @@ namespace AxMSForms
 				// Falls back to the base font when the control is missing or its properties are
 				// not valid.
 				if (((this.ocx != null) && base.PropsValid())) {
-					return ((Font)(AxHost.GetFontFromIFont(this.ocx.Font)));
+					return ((System.Drawing.Font)(AxHost.GetFontFromIFont(this.ocx.Font)));
 				}
 				return base.Font;
 			}

@@ -30,6 +30,37 @@ static class Program
         checkBox.MouseUp -= onMouseUp;
         Console.WriteLine($"CheckBox connections after the handler is removed: {control.Sinks(typeof(MSForms.MdcCheckBoxEvents).GUID).Count}");
         ((IDisposable)checkBox).Dispose();
+
+        // AxMSForms wrappers: the control's connection point calls the wrapper's multicaster, which raises
+        // the wrapper's .NET events. Here the calls are made as the connection point makes them.
+        using (var box = new AxMSForms.AxCheckBox())
+        using (var text = new AxMSForms.AxTextBox())
+        {
+            box.ClickEvent += (sender, e) => Console.WriteLine($"AxCheckBox Click, sender {sender.GetType().Name}");
+            text.KeyDownEvent += (sender, e) => Console.WriteLine($"AxTextBox KeyDown: KeyCode={e.keyCode} Shift={e.shift}");
+            text.Change += (sender, e) => Console.WriteLine($"AxTextBox Change, sender {sender.GetType().Name}");
+            MSForms.MdcCheckBoxEvents boxEvents = new AxMSForms.AxCheckBoxEventMulticaster(box);
+            boxEvents.Click();
+            MSForms.MdcTextEvents textEvents = new AxMSForms.AxTextBoxEventMulticaster(text);
+            textEvents.KeyDown(new KeyCode(65), 1);
+            textEvents.Change();
+            try
+            {
+                Console.WriteLine(text.SelText);
+            }
+            catch (System.Windows.Forms.AxHost.InvalidActiveXStateException error)
+            {
+                Console.WriteLine($"AxTextBox.SelText before its control exists: {error.GetType().Name} ({error})");
+            }
+        }
+    }
+
+    // The key code object that the control hands to a key event.
+    class KeyCode : MSForms.ReturnInteger
+    {
+        readonly int code;
+        public KeyCode(int code) => this.code = code;
+        public override string ToString() => code.ToString();
     }
 
     // What the runtime does on the first handler for an X_Event interface: its ComEventInterface attribute

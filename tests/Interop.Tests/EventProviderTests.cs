@@ -62,7 +62,7 @@ public class EventProviderTests
     }
 
     // A value of the type, different for each position; null where the test cannot make one (a COM interface).
-    static object Sample(Type type, int position)
+    internal static object Sample(Type type, int position)
     {
         if (type.IsByRef) type = type.GetElementType();
         if (type == typeof(string)) return "text" + position;

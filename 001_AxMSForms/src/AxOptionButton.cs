@@ -1,0 +1,281 @@
+namespace AxMSForms {
+
+    using System;
+    using System.ComponentModel;
+    using System.Runtime.CompilerServices;
+    using System.Windows.Forms;
+
+
+    /// <summary>
+    /// Hosts the Forms 2.0 option button and relays its MdcOptionButtonEvents notifications as .NET events. The
+    /// class id below must match the one passed to the base constructor.
+    /// </summary>
+    [AxHost.ClsidAttribute("{8bd21d50-ec42-11ce-9e0d-00aa006002f3}"), DesignTimeVisible(true)]
+    public class AxOptionButton : AxHost
+    {
+        /// <summary>
+        /// The control object from GetOcx(), kept only as the source CreateSink connects to. It is
+        /// untyped because this wrapper forwards no property or method to the control.
+        /// </summary>
+        private object ocx;
+
+        /// <summary>
+        /// The event sink object. It lives as long as the connection that the cookie represents.
+        /// </summary>
+        private AxOptionButtonEventMulticaster eventMulticaster;
+        /// <summary>
+        /// Needed to disconnect the sink in DetachSink. It is null if connecting failed.
+        /// </summary>
+        private AxHost.ConnectionPointCookie cookie;
+
+        /// <summary>
+        /// Each event is backed by a private delegate field, which the Raise methods invoke.
+        /// </summary>
+        private MdcOptionButtonEvents_MouseUpEventHandler onMouseUpEvent;
+        private MdcOptionButtonEvents_MouseMoveEventHandler onMouseMoveEvent;
+        private MdcOptionButtonEvents_MouseDownEventHandler onMouseDownEvent;
+        private MdcOptionButtonEvents_KeyUpEventHandler onKeyUpEvent;
+        private MdcOptionButtonEvents_KeyPressEventHandler onKeyPressEvent;
+        private MdcOptionButtonEvents_KeyDownEventHandler onKeyDownEvent;
+        private MdcOptionButtonEvents_ErrorEventHandler onError;
+        private MdcOptionButtonEvents_DblClickEventHandler onDblClick;
+        private EventHandler onClickEvent;
+        private EventHandler onChange;
+        private MdcOptionButtonEvents_BeforeDropOrPasteEventHandler onBeforeDropOrPaste;
+        private MdcOptionButtonEvents_BeforeDragOverEventHandler onBeforeDragOver;
+
+
+        public AxOptionButton() : base("8bd21d50-ec42-11ce-9e0d-00aa006002f3")
+        {
+        }
+
+        public event MdcOptionButtonEvents_MouseUpEventHandler MouseUpEvent {
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            add {
+                onMouseUpEvent += value;
+            }
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            remove {
+                onMouseUpEvent -= value;
+            }
+        }
+
+        public event MdcOptionButtonEvents_MouseMoveEventHandler MouseMoveEvent {
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            add {
+                onMouseMoveEvent += value;
+            }
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            remove {
+                onMouseMoveEvent -= value;
+            }
+        }
+
+        public event MdcOptionButtonEvents_MouseDownEventHandler MouseDownEvent {
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            add {
+                onMouseDownEvent += value;
+            }
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            remove {
+                onMouseDownEvent -= value;
+            }
+        }
+
+        public event MdcOptionButtonEvents_KeyUpEventHandler KeyUpEvent {
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            add {
+                onKeyUpEvent += value;
+            }
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            remove {
+                onKeyUpEvent -= value;
+            }
+        }
+
+        public event MdcOptionButtonEvents_KeyPressEventHandler KeyPressEvent {
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            add {
+                onKeyPressEvent += value;
+            }
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            remove {
+                onKeyPressEvent -= value;
+            }
+        }
+
+        public event MdcOptionButtonEvents_KeyDownEventHandler KeyDownEvent {
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            add {
+                onKeyDownEvent += value;
+            }
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            remove {
+                onKeyDownEvent -= value;
+            }
+        }
+
+        public event MdcOptionButtonEvents_ErrorEventHandler Error {
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            add {
+                onError += value;
+            }
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            remove {
+                onError -= value;
+            }
+        }
+
+        public event MdcOptionButtonEvents_DblClickEventHandler DblClick {
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            add {
+                onDblClick += value;
+            }
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            remove {
+                onDblClick -= value;
+            }
+        }
+
+        public event EventHandler ClickEvent {
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            add {
+                onClickEvent += value;
+            }
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            remove {
+                onClickEvent -= value;
+            }
+        }
+
+        public event EventHandler Change {
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            add {
+                onChange += value;
+            }
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            remove {
+                onChange -= value;
+            }
+        }
+
+        public event MdcOptionButtonEvents_BeforeDropOrPasteEventHandler BeforeDropOrPaste {
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            add {
+                onBeforeDropOrPaste += value;
+            }
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            remove {
+                onBeforeDropOrPaste -= value;
+            }
+        }
+
+        public event MdcOptionButtonEvents_BeforeDragOverEventHandler BeforeDragOver {
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            add {
+                onBeforeDragOver += value;
+            }
+            [MethodImpl(MethodImplOptions.Synchronized)]
+            remove {
+                onBeforeDragOver -= value;
+            }
+        }
+
+        /// <summary>
+        /// AxHost calls this once the control exists. Failures are swallowed, so creating the
+        /// control never fails because of the events.
+        /// </summary>
+        protected override void CreateSink() {
+            try {
+                eventMulticaster = new AxOptionButtonEventMulticaster(this);
+                cookie = new AxHost.ConnectionPointCookie(ocx, eventMulticaster, typeof(MSForms.MdcOptionButtonEvents));
+            }
+            catch {
+            }
+        }
+
+        /// <summary>
+        /// The counterpart to CreateSink. A null cookie left by a failed CreateSink throws here,
+        /// and that is discarded too.
+        /// </summary>
+        protected override void DetachSink() {
+            try {
+                cookie.Disconnect();
+            }
+            catch {
+            }
+        }
+
+        /// <summary>
+        /// AxHost calls this after creating the control. It is the only place where ocx is
+        /// assigned.
+        /// </summary>
+        protected override void AttachInterfaces() {
+            try {
+                ocx = GetOcx();
+            }
+            catch {
+            }
+        }
+
+        internal void RaiseOnMouseUpEvent(System.Object sender, MdcOptionButtonEvents_MouseUpEvent e) {
+            if (onMouseUpEvent != null)
+                onMouseUpEvent(sender, e);
+        }
+
+        internal void RaiseOnMouseMoveEvent(System.Object sender, MdcOptionButtonEvents_MouseMoveEvent e) {
+            if (onMouseMoveEvent != null)
+                onMouseMoveEvent(sender, e);
+        }
+
+        internal void RaiseOnMouseDownEvent(System.Object sender, MdcOptionButtonEvents_MouseDownEvent e) {
+            if (onMouseDownEvent != null)
+                onMouseDownEvent(sender, e);
+        }
+
+        internal void RaiseOnKeyUpEvent(System.Object sender, MdcOptionButtonEvents_KeyUpEvent e) {
+            if (onKeyUpEvent != null)
+                onKeyUpEvent(sender, e);
+        }
+
+        internal void RaiseOnKeyPressEvent(System.Object sender, MdcOptionButtonEvents_KeyPressEvent e) {
+            if (onKeyPressEvent != null)
+                onKeyPressEvent(sender, e);
+        }
+
+        internal void RaiseOnKeyDownEvent(System.Object sender, MdcOptionButtonEvents_KeyDownEvent e) {
+            if (onKeyDownEvent != null)
+                onKeyDownEvent(sender, e);
+        }
+
+        internal void RaiseOnError(System.Object sender, MdcOptionButtonEvents_ErrorEvent e) {
+            if (onError != null)
+                onError(sender, e);
+        }
+
+        internal void RaiseOnDblClick(System.Object sender, MdcOptionButtonEvents_DblClickEvent e) {
+            if (onDblClick != null)
+                onDblClick(sender, e);
+        }
+
+        internal void RaiseOnClickEvent(System.Object sender, EventArgs e) {
+            if (onClickEvent != null)
+                onClickEvent(sender, e);
+        }
+
+        internal void RaiseOnChange(System.Object sender, EventArgs e) {
+            if (onChange != null)
+                onChange(sender, e);
+        }
+
+        internal void RaiseOnBeforeDropOrPaste(System.Object sender, MdcOptionButtonEvents_BeforeDropOrPasteEvent e) {
+            if (onBeforeDropOrPaste != null)
+                onBeforeDropOrPaste(sender, e);
+        }
+
+        internal void RaiseOnBeforeDragOver(System.Object sender, MdcOptionButtonEvents_BeforeDragOverEvent e) {
+            if (onBeforeDragOver != null)
+                onBeforeDragOver(sender, e);
+        }
+    }
+}
