@@ -17,7 +17,7 @@ namespace ConnectionPoints
         private readonly Dictionary<Guid, ConnectionPoint> points = new Dictionary<Guid, ConnectionPoint>();
 
         /// <summary>The connection point of this interface id, made on the first request.</summary>
-        public ConnectionPoint Point(Guid iid)
+        private ConnectionPoint Point(Guid iid)
         {
             lock (points)
             {
