@@ -92,6 +92,7 @@ namespace MSForms {
             System.Threading.Monitor.Enter(this);
             try
             {
+                if (this.m_aEventSinkHelpers == null) return;
                 // Count is read once. The loop exits right after its single RemoveAt, so it never
                 // indexes past the shrunken list.
                 int count = this.m_aEventSinkHelpers.Count;
@@ -175,6 +176,7 @@ namespace MSForms {
             System.Threading.Monitor.Enter(this);
             try
             {
+                if (this.m_aEventSinkHelpers == null) return;
                 int count = this.m_aEventSinkHelpers.Count;
                 int index = 0;
                 if (0 < count)
@@ -244,6 +246,7 @@ namespace MSForms {
             System.Threading.Monitor.Enter(this);
             try
             {
+                if (this.m_aEventSinkHelpers == null) return;
                 int count = this.m_aEventSinkHelpers.Count;
                 int index = 0;
                 if (0 < count)
@@ -313,6 +316,7 @@ namespace MSForms {
             System.Threading.Monitor.Enter(this);
             try
             {
+                if (this.m_aEventSinkHelpers == null) return;
                 int count = this.m_aEventSinkHelpers.Count;
                 int index = 0;
                 if (0 < count)
@@ -382,6 +386,7 @@ namespace MSForms {
             System.Threading.Monitor.Enter(this);
             try
             {
+                if (this.m_aEventSinkHelpers == null) return;
                 int count = this.m_aEventSinkHelpers.Count;
                 int index = 0;
                 if (0 < count)
@@ -451,6 +456,7 @@ namespace MSForms {
             System.Threading.Monitor.Enter(this);
             try
             {
+                if (this.m_aEventSinkHelpers == null) return;
                 int count = this.m_aEventSinkHelpers.Count;
                 int index = 0;
                 if (0 < count)
@@ -520,6 +526,7 @@ namespace MSForms {
             System.Threading.Monitor.Enter(this);
             try
             {
+                if (this.m_aEventSinkHelpers == null) return;
                 int count = this.m_aEventSinkHelpers.Count;
                 int index = 0;
                 if (0 < count)
@@ -589,6 +596,7 @@ namespace MSForms {
             System.Threading.Monitor.Enter(this);
             try
             {
+                if (this.m_aEventSinkHelpers == null) return;
                 int count = this.m_aEventSinkHelpers.Count;
                 int index = 0;
                 if (0 < count)
@@ -658,6 +666,7 @@ namespace MSForms {
             System.Threading.Monitor.Enter(this);
             try
             {
+                if (this.m_aEventSinkHelpers == null) return;
                 int count = this.m_aEventSinkHelpers.Count;
                 int index = 0;
                 if (0 < count)
@@ -727,6 +736,7 @@ namespace MSForms {
             System.Threading.Monitor.Enter(this);
             try
             {
+                if (this.m_aEventSinkHelpers == null) return;
                 int count = this.m_aEventSinkHelpers.Count;
                 int index = 0;
                 if (0 < count)
@@ -796,6 +806,7 @@ namespace MSForms {
             System.Threading.Monitor.Enter(this);
             try
             {
+                if (this.m_aEventSinkHelpers == null) return;
                 int count = this.m_aEventSinkHelpers.Count;
                 int index = 0;
                 if (0 < count)
@@ -865,6 +876,7 @@ namespace MSForms {
             System.Threading.Monitor.Enter(this);
             try
             {
+                if (this.m_aEventSinkHelpers == null) return;
                 int count = this.m_aEventSinkHelpers.Count;
                 int index = 0;
                 if (0 < count)
@@ -934,6 +946,7 @@ namespace MSForms {
             System.Threading.Monitor.Enter(this);
             try
             {
+                if (this.m_aEventSinkHelpers == null) return;
                 int count = this.m_aEventSinkHelpers.Count;
                 int index = 0;
                 if (0 < count)
@@ -1003,6 +1016,7 @@ namespace MSForms {
             System.Threading.Monitor.Enter(this);
             try
             {
+                if (this.m_aEventSinkHelpers == null) return;
                 int count = this.m_aEventSinkHelpers.Count;
                 int index = 0;
                 if (0 < count)
@@ -1072,6 +1086,7 @@ namespace MSForms {
             System.Threading.Monitor.Enter(this);
             try
             {
+                if (this.m_aEventSinkHelpers == null) return;
                 int count = this.m_aEventSinkHelpers.Count;
                 int index = 0;
                 if (0 < count)
@@ -1141,6 +1156,7 @@ namespace MSForms {
             System.Threading.Monitor.Enter(this);
             try
             {
+                if (this.m_aEventSinkHelpers == null) return;
                 int count = this.m_aEventSinkHelpers.Count;
                 int index = 0;
                 if (0 < count)
@@ -1210,6 +1226,7 @@ namespace MSForms {
             System.Threading.Monitor.Enter(this);
             try
             {
+                if (this.m_aEventSinkHelpers == null) return;
                 int count = this.m_aEventSinkHelpers.Count;
                 int index = 0;
                 if (0 < count)

@@ -90,6 +90,7 @@ namespace MSForms {
         System.Threading.Monitor.Enter(this);
         try
         {
+          if (m_aEventSinkHelpers == null) return;
           int aCount = m_aEventSinkHelpers.Count;
           // aCount is read once before the loop. This only works because the loop breaks right
           // after RemoveAt, so the shrunken list is never indexed again with the old count.
@@ -157,6 +158,7 @@ namespace MSForms {
         System.Threading.Monitor.Enter(this);
         try
         {
+          if (m_aEventSinkHelpers == null) return;
           int aCount = m_aEventSinkHelpers.Count;
           for (int i = 0; i < aCount; i++)
           {
@@ -213,6 +215,7 @@ namespace MSForms {
         System.Threading.Monitor.Enter(this);
         try
         {
+          if (m_aEventSinkHelpers == null) return;
           int aCount = m_aEventSinkHelpers.Count;
           for (int i = 0; i < aCount; i++)
           {
@@ -269,6 +272,7 @@ namespace MSForms {
         System.Threading.Monitor.Enter(this);
         try
         {
+          if (m_aEventSinkHelpers == null) return;
           int aCount = m_aEventSinkHelpers.Count;
           for (int i = 0; i < aCount; i++)
           {
@@ -325,6 +329,7 @@ namespace MSForms {
         System.Threading.Monitor.Enter(this);
         try
         {
+          if (m_aEventSinkHelpers == null) return;
           int aCount = m_aEventSinkHelpers.Count;
           for (int i = 0; i < aCount; i++)
           {
@@ -381,6 +386,7 @@ namespace MSForms {
         System.Threading.Monitor.Enter(this);
         try
         {
+          if (m_aEventSinkHelpers == null) return;
           int aCount = m_aEventSinkHelpers.Count;
           for (int i = 0; i < aCount; i++)
           {
@@ -437,6 +443,7 @@ namespace MSForms {
         System.Threading.Monitor.Enter(this);
         try
         {
+          if (m_aEventSinkHelpers == null) return;
           int aCount = m_aEventSinkHelpers.Count;
           for (int i = 0; i < aCount; i++)
           {
@@ -493,6 +500,7 @@ namespace MSForms {
         System.Threading.Monitor.Enter(this);
         try
         {
+          if (m_aEventSinkHelpers == null) return;
           int aCount = m_aEventSinkHelpers.Count;
           for (int i = 0; i < aCount; i++)
           {
@@ -621,6 +629,7 @@ namespace MSForms {
         System.Threading.Monitor.Enter(this);
         try
         {
+          if (m_aEventSinkHelpers == null) return;
           int aCount = m_aEventSinkHelpers.Count;
           for (int i = 0; i < aCount; i++)
           {
@@ -743,6 +752,7 @@ namespace MSForms {
         System.Threading.Monitor.Enter(this);
         try
         {
+          if (m_aEventSinkHelpers == null) return;
           int aCount = m_aEventSinkHelpers.Count;
           for (int i = 0; i < aCount; i++)
           {
@@ -861,6 +871,7 @@ namespace MSForms {
         System.Threading.Monitor.Enter(this);
         try
         {
+          if (m_aEventSinkHelpers == null) return;
           int aCount = m_aEventSinkHelpers.Count;
           for (int i = 0; i < aCount; i++)
           {
@@ -980,6 +991,7 @@ namespace MSForms {
         System.Threading.Monitor.Enter(this);
         try
         {
+          if (m_aEventSinkHelpers == null) return;
           int aCount = m_aEventSinkHelpers.Count;
           for (int i = 0; i < aCount; i++)
           {

@@ -75,6 +75,7 @@ namespace MSForms {
         public void remove_MouseUp(MdcCheckBoxEvents_MouseUpEventHandler  handler)  {
            Monitor.Enter(this);
            try {
+              if (m_aEventSinkHelpers == null) return;
               // Read before the loop. The loop breaks right after RemoveAt, so this old bound is
               // never used to index past the shortened list.
               int count = m_aEventSinkHelpers.Count;
@@ -130,6 +131,7 @@ namespace MSForms {
         public void remove_MouseMove(MdcCheckBoxEvents_MouseMoveEventHandler  handler)  {
            Monitor.Enter(this);
            try {
+              if (m_aEventSinkHelpers == null) return;
               int count = m_aEventSinkHelpers.Count;
               for (int index = 0;  index < count;  index++) {
                  MdcCheckBoxEvents_SinkHelper tmp_SinkHelper = (MdcCheckBoxEvents_SinkHelper)m_aEventSinkHelpers[index];
@@ -173,6 +175,7 @@ namespace MSForms {
         public void remove_MouseDown(MdcCheckBoxEvents_MouseDownEventHandler  handler)  {
            Monitor.Enter(this);
            try {
+              if (m_aEventSinkHelpers == null) return;
               int count = m_aEventSinkHelpers.Count;
               for (int index = 0;  index < count;  index++) {
                  MdcCheckBoxEvents_SinkHelper tmp_SinkHelper = (MdcCheckBoxEvents_SinkHelper)m_aEventSinkHelpers[index];
@@ -216,6 +219,7 @@ namespace MSForms {
         public void remove_KeyUp(MdcCheckBoxEvents_KeyUpEventHandler  handler)  {
            Monitor.Enter(this);
            try {
+              if (m_aEventSinkHelpers == null) return;
               int count = m_aEventSinkHelpers.Count;
               for (int index = 0;  index < count;  index++) {
                  MdcCheckBoxEvents_SinkHelper tmp_SinkHelper = (MdcCheckBoxEvents_SinkHelper)m_aEventSinkHelpers[index];
@@ -259,6 +263,7 @@ namespace MSForms {
         public void remove_KeyPress(MdcCheckBoxEvents_KeyPressEventHandler  handler)  {
            Monitor.Enter(this);
            try {
+              if (m_aEventSinkHelpers == null) return;
               int count = m_aEventSinkHelpers.Count;
               for (int index = 0;  index < count;  index++) {
                  MdcCheckBoxEvents_SinkHelper tmp_SinkHelper = (MdcCheckBoxEvents_SinkHelper)m_aEventSinkHelpers[index];
@@ -303,6 +308,7 @@ namespace MSForms {
         public void remove_KeyDown(MdcCheckBoxEvents_KeyDownEventHandler  handler)  {
            Monitor.Enter(this);
            try {
+              if (m_aEventSinkHelpers == null) return;
               int count = m_aEventSinkHelpers.Count;
               for (int index = 0;  index < count;  index++) {
                  MdcCheckBoxEvents_SinkHelper tmp_SinkHelper = (MdcCheckBoxEvents_SinkHelper)m_aEventSinkHelpers[index];
@@ -346,6 +352,7 @@ namespace MSForms {
         public void remove_Error(MdcCheckBoxEvents_ErrorEventHandler  handler)  {
            Monitor.Enter(this);
            try {
+              if (m_aEventSinkHelpers == null) return;
               int count = m_aEventSinkHelpers.Count;
               for (int index = 0;  index < count;  index++) {
                  MdcCheckBoxEvents_SinkHelper tmp_SinkHelper = (MdcCheckBoxEvents_SinkHelper)m_aEventSinkHelpers[index];
@@ -389,6 +396,7 @@ namespace MSForms {
         public void remove_DblClick(MdcCheckBoxEvents_DblClickEventHandler  handler)  {
            Monitor.Enter(this);
            try {
+              if (m_aEventSinkHelpers == null) return;
               int count = m_aEventSinkHelpers.Count;
               for (int index = 0;  index < count;  index++) {
                  MdcCheckBoxEvents_SinkHelper tmp_SinkHelper = (MdcCheckBoxEvents_SinkHelper)m_aEventSinkHelpers[index];
@@ -432,6 +440,7 @@ namespace MSForms {
         public void remove_Click(MdcCheckBoxEvents_ClickEventHandler  handler)  {
            Monitor.Enter(this);
            try {
+              if (m_aEventSinkHelpers == null) return;
               int count = m_aEventSinkHelpers.Count;
               for (int index = 0;  index < count;  index++) {
                  MdcCheckBoxEvents_SinkHelper tmp_SinkHelper = (MdcCheckBoxEvents_SinkHelper)m_aEventSinkHelpers[index];
@@ -475,6 +484,7 @@ namespace MSForms {
         public void remove_Change(MdcCheckBoxEvents_ChangeEventHandler  handler)  {
            Monitor.Enter(this);
            try {
+              if (m_aEventSinkHelpers == null) return;
               int count = m_aEventSinkHelpers.Count;
               for (int index = 0;  index < count;  index++) {
                  MdcCheckBoxEvents_SinkHelper tmp_SinkHelper = (MdcCheckBoxEvents_SinkHelper)m_aEventSinkHelpers[index];
@@ -518,6 +528,7 @@ namespace MSForms {
         public void remove_BeforeDropOrPaste(MdcCheckBoxEvents_BeforeDropOrPasteEventHandler  handler)  {
            Monitor.Enter(this);
            try {
+              if (m_aEventSinkHelpers == null) return;
               int count = m_aEventSinkHelpers.Count;
               for (int index = 0;  index < count;  index++) {
                  MdcCheckBoxEvents_SinkHelper tmp_SinkHelper = (MdcCheckBoxEvents_SinkHelper)m_aEventSinkHelpers[index];
@@ -561,6 +572,7 @@ namespace MSForms {
         public void remove_BeforeDragOver(MdcCheckBoxEvents_BeforeDragOverEventHandler  handler)  {
            Monitor.Enter(this);
            try {
+              if (m_aEventSinkHelpers == null) return;
               int count = m_aEventSinkHelpers.Count;
               for (int index = 0;  index < count;  index++) {
                  MdcCheckBoxEvents_SinkHelper tmp_SinkHelper = (MdcCheckBoxEvents_SinkHelper)m_aEventSinkHelpers[index];

@@ -61,6 +61,7 @@ namespace MSComctlLib {
 		public  void remove_OLEDragDrop(MSComctlLib.IProgressBarEvents_OLEDragDropEventHandler handler) {
 			lock(this) {
 				int index = 0;
+				if (this.m_aEventSinkHelpers == null) return;
 				for (index = 0; (index < this.m_aEventSinkHelpers.Count); index = (index + 1)) {
 					MSComctlLib.IProgressBarEvents_SinkHelper helper = ((MSComctlLib.IProgressBarEvents_SinkHelper) (this.m_aEventSinkHelpers[index]));
 					if (helper.m_OLEDragDropDelegate != null && (helper.m_OLEDragDropDelegate.Equals(handler) == true)) {
@@ -100,6 +101,7 @@ namespace MSComctlLib {
 		public  void remove_OLEDragOver(MSComctlLib.IProgressBarEvents_OLEDragOverEventHandler handler) {
 			lock(this) {
 				int index = 0;
+				if (this.m_aEventSinkHelpers == null) return;
 				for (index = 0; (index < this.m_aEventSinkHelpers.Count); index = (index + 1)) {
 					MSComctlLib.IProgressBarEvents_SinkHelper helper = ((MSComctlLib.IProgressBarEvents_SinkHelper) (this.m_aEventSinkHelpers[index]));
 					if (helper.m_OLEDragOverDelegate != null && (helper.m_OLEDragOverDelegate.Equals(handler) == true)) {
@@ -136,6 +138,7 @@ namespace MSComctlLib {
 		public  void remove_OLECompleteDrag(MSComctlLib.IProgressBarEvents_OLECompleteDragEventHandler handler) {
 			lock(this) {
 				int index = 0;
+				if (this.m_aEventSinkHelpers == null) return;
 				for (index = 0; (index < this.m_aEventSinkHelpers.Count); index = (index + 1)) {
 					MSComctlLib.IProgressBarEvents_SinkHelper helper = ((MSComctlLib.IProgressBarEvents_SinkHelper) (this.m_aEventSinkHelpers[index]));
 					if (helper.m_OLECompleteDragDelegate != null && (helper.m_OLECompleteDragDelegate.Equals(handler) == true)) {
@@ -171,6 +174,7 @@ namespace MSComctlLib {
 		public  void remove_OLESetData(MSComctlLib.IProgressBarEvents_OLESetDataEventHandler handler) {
 			lock(this) {
 				int index = 0;
+				if (this.m_aEventSinkHelpers == null) return;
 				for (index = 0; (index < this.m_aEventSinkHelpers.Count); index = (index + 1)) {
 					MSComctlLib.IProgressBarEvents_SinkHelper helper = ((MSComctlLib.IProgressBarEvents_SinkHelper) (this.m_aEventSinkHelpers[index]));
 					if (helper.m_OLESetDataDelegate != null && (helper.m_OLESetDataDelegate.Equals(handler) == true)) {
@@ -207,6 +211,7 @@ namespace MSComctlLib {
 		public  void remove_OLEGiveFeedback(MSComctlLib.IProgressBarEvents_OLEGiveFeedbackEventHandler handler) {
 			lock(this) {
 				int index = 0;
+				if (this.m_aEventSinkHelpers == null) return;
 				for (index = 0; (index < this.m_aEventSinkHelpers.Count); index = (index + 1)) {
 					MSComctlLib.IProgressBarEvents_SinkHelper helper = ((MSComctlLib.IProgressBarEvents_SinkHelper) (this.m_aEventSinkHelpers[index]));
 					if (helper.m_OLEGiveFeedbackDelegate != null && (helper.m_OLEGiveFeedbackDelegate.Equals(handler) == true)) {
@@ -242,6 +247,7 @@ namespace MSComctlLib {
 		public  void remove_OLEStartDrag(MSComctlLib.IProgressBarEvents_OLEStartDragEventHandler handler) {
 			lock(this) {
 				int index = 0;
+				if (this.m_aEventSinkHelpers == null) return;
 				for (index = 0; (index < this.m_aEventSinkHelpers.Count); index = (index + 1)) {
 					MSComctlLib.IProgressBarEvents_SinkHelper helper = ((MSComctlLib.IProgressBarEvents_SinkHelper) (this.m_aEventSinkHelpers[index]));
 					if (helper.m_OLEStartDragDelegate != null && (helper.m_OLEStartDragDelegate.Equals(handler) == true)) {
@@ -277,6 +283,7 @@ namespace MSComctlLib {
 		public  void remove_Click(MSComctlLib.IProgressBarEvents_ClickEventHandler handler) {
 			lock(this) {
 				int index = 0;
+				if (this.m_aEventSinkHelpers == null) return;
 				for (index = 0; (index < this.m_aEventSinkHelpers.Count); index = (index + 1)) {
 					MSComctlLib.IProgressBarEvents_SinkHelper helper = ((MSComctlLib.IProgressBarEvents_SinkHelper) (this.m_aEventSinkHelpers[index]));
 					if (helper.m_ClickDelegate != null && (helper.m_ClickDelegate.Equals(handler) == true)) {
@@ -312,6 +319,7 @@ namespace MSComctlLib {
 		public  void remove_MouseUp(MSComctlLib.IProgressBarEvents_MouseUpEventHandler handler) {
 			lock(this) {
 				int index = 0;
+				if (this.m_aEventSinkHelpers == null) return;
 				for (index = 0; (index < this.m_aEventSinkHelpers.Count); index = (index + 1)) {
 					MSComctlLib.IProgressBarEvents_SinkHelper helper = ((MSComctlLib.IProgressBarEvents_SinkHelper) (this.m_aEventSinkHelpers[index]));
 					if (helper.m_MouseUpDelegate != null && (helper.m_MouseUpDelegate.Equals(handler) == true)) {
@@ -347,6 +355,7 @@ namespace MSComctlLib {
 		public  void remove_MouseMove(MSComctlLib.IProgressBarEvents_MouseMoveEventHandler handler) {
 			lock(this) {
 				int index = 0;
+				if (this.m_aEventSinkHelpers == null) return;
 				for (index = 0; (index < this.m_aEventSinkHelpers.Count); index = (index + 1)) {
 					MSComctlLib.IProgressBarEvents_SinkHelper helper = ((MSComctlLib.IProgressBarEvents_SinkHelper) (this.m_aEventSinkHelpers[index]));
 					if (helper.m_MouseMoveDelegate != null && (helper.m_MouseMoveDelegate.Equals(handler) == true)) {
@@ -382,6 +391,7 @@ namespace MSComctlLib {
 		public  void remove_MouseDown(MSComctlLib.IProgressBarEvents_MouseDownEventHandler handler) {
 			lock(this) {
 				int index = 0;
+				if (this.m_aEventSinkHelpers == null) return;
 				for (index = 0; (index < this.m_aEventSinkHelpers.Count); index = (index + 1)) {
 					MSComctlLib.IProgressBarEvents_SinkHelper helper = ((MSComctlLib.IProgressBarEvents_SinkHelper) (this.m_aEventSinkHelpers[index]));
 					if (helper.m_MouseDownDelegate != null && (helper.m_MouseDownDelegate.Equals(handler) == true)) {

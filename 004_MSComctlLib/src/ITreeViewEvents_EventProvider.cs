@@ -98,6 +98,7 @@ internal sealed partial class ITreeViewEvents_EventProvider : ITreeViewEvents_Ev
 		Monitor.Enter(this);
 		try 
 		{
+			if (m_aEventSinkHelpers == null) return;
 			// m_aEventSinkHelpers is null before the first add and again after the last remove, so
 			// this line needs at least one registered handler.
 			int aCount = m_aEventSinkHelpers.Count;
@@ -184,6 +185,7 @@ internal sealed partial class ITreeViewEvents_EventProvider : ITreeViewEvents_Ev
 		Monitor.Enter(this);
 		try 
 		{
+			if (m_aEventSinkHelpers == null) return;
 			int aCount = m_aEventSinkHelpers.Count;
 			for (int aCookie = 0; aCookie<aCount; aCookie++)
 			{
@@ -254,6 +256,7 @@ internal sealed partial class ITreeViewEvents_EventProvider : ITreeViewEvents_Ev
 		Monitor.Enter(this);
 		try 
 		{
+			if (m_aEventSinkHelpers == null) return;
 			int aCount = m_aEventSinkHelpers.Count;
 			for (int aCookie = 0; aCookie<aCount; aCookie++)
 			{
@@ -323,6 +326,7 @@ internal sealed partial class ITreeViewEvents_EventProvider : ITreeViewEvents_Ev
 		Monitor.Enter(this);
 		try 
 		{
+			if (m_aEventSinkHelpers == null) return;
 			int aCount = m_aEventSinkHelpers.Count;
 			for (int aCookie = 0; aCookie<aCount; aCookie++)
 			{
@@ -392,6 +396,7 @@ internal sealed partial class ITreeViewEvents_EventProvider : ITreeViewEvents_Ev
 		Monitor.Enter(this);
 		try 
 		{
+			if (m_aEventSinkHelpers == null) return;
 			int aCount = m_aEventSinkHelpers.Count;
 			for (int aCookie = 0; aCookie<aCount; aCookie++)
 			{
@@ -461,6 +466,7 @@ internal sealed partial class ITreeViewEvents_EventProvider : ITreeViewEvents_Ev
 		Monitor.Enter(this);
 		try 
 		{
+			if (m_aEventSinkHelpers == null) return;
 			int aCount = m_aEventSinkHelpers.Count;
 			for (int aCookie = 0; aCookie<aCount; aCookie++)
 			{
@@ -530,6 +536,7 @@ internal sealed partial class ITreeViewEvents_EventProvider : ITreeViewEvents_Ev
 		Monitor.Enter(this);
 		try 
 		{
+			if (m_aEventSinkHelpers == null) return;
 			int aCount = m_aEventSinkHelpers.Count;
 			for (int aCookie = 0; aCookie<aCount; aCookie++)
 			{
@@ -599,6 +606,7 @@ internal sealed partial class ITreeViewEvents_EventProvider : ITreeViewEvents_Ev
 		Monitor.Enter(this);
 		try 
 		{
+			if (m_aEventSinkHelpers == null) return;
 			int aCount = m_aEventSinkHelpers.Count;
 			for (int aCookie = 0; aCookie<aCount; aCookie++)
 			{
@@ -668,6 +676,7 @@ internal sealed partial class ITreeViewEvents_EventProvider : ITreeViewEvents_Ev
 		Monitor.Enter(this);
 		try 
 		{
+			if (m_aEventSinkHelpers == null) return;
 			int aCount = m_aEventSinkHelpers.Count;
 			for (int aCookie = 0; aCookie<aCount; aCookie++)
 			{
@@ -737,6 +746,7 @@ internal sealed partial class ITreeViewEvents_EventProvider : ITreeViewEvents_Ev
 		Monitor.Enter(this);
 		try 
 		{
+			if (m_aEventSinkHelpers == null) return;
 			int aCount = m_aEventSinkHelpers.Count;
 			for (int aCookie = 0; aCookie<aCount; aCookie++)
 			{
@@ -806,6 +816,7 @@ internal sealed partial class ITreeViewEvents_EventProvider : ITreeViewEvents_Ev
 		Monitor.Enter(this);
 		try 
 		{
+			if (m_aEventSinkHelpers == null) return;
 			int aCount = m_aEventSinkHelpers.Count;
 			for (int aCookie = 0; aCookie<aCount; aCookie++)
 			{
@@ -875,6 +886,7 @@ internal sealed partial class ITreeViewEvents_EventProvider : ITreeViewEvents_Ev
 		Monitor.Enter(this);
 		try 
 		{
+			if (m_aEventSinkHelpers == null) return;
 			int aCount = m_aEventSinkHelpers.Count;
 			for (int aCookie = 0; aCookie<aCount; aCookie++)
 			{
@@ -944,6 +956,7 @@ internal sealed partial class ITreeViewEvents_EventProvider : ITreeViewEvents_Ev
 		Monitor.Enter(this);
 		try 
 		{
+			if (m_aEventSinkHelpers == null) return;
 			int aCount = m_aEventSinkHelpers.Count;
 			for (int aCookie = 0; aCookie<aCount; aCookie++)
 			{
@@ -1013,6 +1026,7 @@ internal sealed partial class ITreeViewEvents_EventProvider : ITreeViewEvents_Ev
 		Monitor.Enter(this);
 		try 
 		{
+			if (m_aEventSinkHelpers == null) return;
 			int aCount = m_aEventSinkHelpers.Count;
 			for (int aCookie = 0; aCookie<aCount; aCookie++)
 			{
@@ -1082,6 +1096,7 @@ internal sealed partial class ITreeViewEvents_EventProvider : ITreeViewEvents_Ev
 		Monitor.Enter(this);
 		try 
 		{
+			if (m_aEventSinkHelpers == null) return;
 			int aCount = m_aEventSinkHelpers.Count;
 			for (int aCookie = 0; aCookie<aCount; aCookie++)
 			{
@@ -1151,6 +1166,7 @@ internal sealed partial class ITreeViewEvents_EventProvider : ITreeViewEvents_Ev
 		Monitor.Enter(this);
 		try 
 		{
+			if (m_aEventSinkHelpers == null) return;
 			int aCount = m_aEventSinkHelpers.Count;
 			for (int aCookie = 0; aCookie<aCount; aCookie++)
 			{
@@ -1220,6 +1236,7 @@ internal sealed partial class ITreeViewEvents_EventProvider : ITreeViewEvents_Ev
 		Monitor.Enter(this);
 		try 
 		{
+			if (m_aEventSinkHelpers == null) return;
 			int aCount = m_aEventSinkHelpers.Count;
 			for (int aCookie = 0; aCookie<aCount; aCookie++)
 			{
@@ -1289,6 +1306,7 @@ internal sealed partial class ITreeViewEvents_EventProvider : ITreeViewEvents_Ev
 		Monitor.Enter(this);
 		try 
 		{
+			if (m_aEventSinkHelpers == null) return;
 			int aCount = m_aEventSinkHelpers.Count;
 			for (int aCookie = 0; aCookie<aCount; aCookie++)
 			{
@@ -1358,6 +1376,7 @@ internal sealed partial class ITreeViewEvents_EventProvider : ITreeViewEvents_Ev
 		Monitor.Enter(this);
 		try 
 		{
+			if (m_aEventSinkHelpers == null) return;
 			int aCount = m_aEventSinkHelpers.Count;
 			for (int aCookie = 0; aCookie<aCount; aCookie++)
 			{
@@ -1427,6 +1446,7 @@ internal sealed partial class ITreeViewEvents_EventProvider : ITreeViewEvents_Ev
 		Monitor.Enter(this);
 		try 
 		{
+			if (m_aEventSinkHelpers == null) return;
 			int aCount = m_aEventSinkHelpers.Count;
 			for (int aCookie = 0; aCookie<aCount; aCookie++)
 			{

@@ -219,6 +219,7 @@ namespace MSComctlLib {
             remove {
                 lock (this) {
                     int iIndex = 0;
+                    if (m_aEventSinkHelpers == null) return;
                     int cnt = m_aEventSinkHelpers.Count;
                     // If no sink holds the handler, the loop ends without changing anything.
                     while ((iIndex < cnt)) {
@@ -266,6 +267,7 @@ namespace MSComctlLib {
             remove {
                 lock (this) {
                     int iIndex = 0;
+                    if (m_aEventSinkHelpers == null) return;
                     int cnt = m_aEventSinkHelpers.Count;
                     while ((iIndex < cnt)) {
                         MSComctlLib.ISliderEvents_SinkHelper tmpSinkHelper = ((MSComctlLib.ISliderEvents_SinkHelper)(m_aEventSinkHelpers[iIndex]));
@@ -303,6 +305,7 @@ namespace MSComctlLib {
             remove {
                 lock (this) {
                     int iIndex = 0;
+                    if (m_aEventSinkHelpers == null) return;
                     int cnt = m_aEventSinkHelpers.Count;
                     while ((iIndex < cnt)) {
                         MSComctlLib.ISliderEvents_SinkHelper tmpSinkHelper = ((MSComctlLib.ISliderEvents_SinkHelper)(m_aEventSinkHelpers[iIndex]));
@@ -340,6 +343,7 @@ namespace MSComctlLib {
             remove {
                 lock (this) {
                     int iIndex = 0;
+                    if (m_aEventSinkHelpers == null) return;
                     int cnt = m_aEventSinkHelpers.Count;
                     while ((iIndex < cnt)) {
                         MSComctlLib.ISliderEvents_SinkHelper tmpSinkHelper = ((MSComctlLib.ISliderEvents_SinkHelper)(m_aEventSinkHelpers[iIndex]));
@@ -377,6 +381,7 @@ namespace MSComctlLib {
             remove {
                 lock (this) {
                     int iIndex = 0;
+                    if (m_aEventSinkHelpers == null) return;
                     int cnt = m_aEventSinkHelpers.Count;
                     while ((iIndex < cnt)) {
                         MSComctlLib.ISliderEvents_SinkHelper tmpSinkHelper = ((MSComctlLib.ISliderEvents_SinkHelper)(m_aEventSinkHelpers[iIndex]));
@@ -414,6 +419,7 @@ namespace MSComctlLib {
             remove {
                 lock (this) {
                     int iIndex = 0;
+                    if (m_aEventSinkHelpers == null) return;
                     int cnt = m_aEventSinkHelpers.Count;
                     while ((iIndex < cnt)) {
                         MSComctlLib.ISliderEvents_SinkHelper tmpSinkHelper = ((MSComctlLib.ISliderEvents_SinkHelper)(m_aEventSinkHelpers[iIndex]));
@@ -451,6 +457,7 @@ namespace MSComctlLib {
             remove {
                 lock (this) {
                     int iIndex = 0;
+                    if (m_aEventSinkHelpers == null) return;
                     int cnt = m_aEventSinkHelpers.Count;
                     while ((iIndex < cnt)) {
                         MSComctlLib.ISliderEvents_SinkHelper tmpSinkHelper = ((MSComctlLib.ISliderEvents_SinkHelper)(m_aEventSinkHelpers[iIndex]));
@@ -488,6 +495,7 @@ namespace MSComctlLib {
             remove {
                 lock (this) {
                     int iIndex = 0;
+                    if (m_aEventSinkHelpers == null) return;
                     int cnt = m_aEventSinkHelpers.Count;
                     while ((iIndex < cnt)) {
                         MSComctlLib.ISliderEvents_SinkHelper tmpSinkHelper = ((MSComctlLib.ISliderEvents_SinkHelper)(m_aEventSinkHelpers[iIndex]));
@@ -525,6 +533,7 @@ namespace MSComctlLib {
             remove {
                 lock (this) {
                     int iIndex = 0;
+                    if (m_aEventSinkHelpers == null) return;
                     int cnt = m_aEventSinkHelpers.Count;
                     while ((iIndex < cnt)) {
                         MSComctlLib.ISliderEvents_SinkHelper tmpSinkHelper = ((MSComctlLib.ISliderEvents_SinkHelper)(m_aEventSinkHelpers[iIndex]));
@@ -562,6 +571,7 @@ namespace MSComctlLib {
             remove {
                 lock (this) {
                     int iIndex = 0;
+                    if (m_aEventSinkHelpers == null) return;
                     int cnt = m_aEventSinkHelpers.Count;
                     while ((iIndex < cnt)) {
                         MSComctlLib.ISliderEvents_SinkHelper tmpSinkHelper = ((MSComctlLib.ISliderEvents_SinkHelper)(m_aEventSinkHelpers[iIndex]));
@@ -599,6 +609,7 @@ namespace MSComctlLib {
             remove {
                 lock (this) {
                     int iIndex = 0;
+                    if (m_aEventSinkHelpers == null) return;
                     int cnt = m_aEventSinkHelpers.Count;
                     while ((iIndex < cnt)) {
                         MSComctlLib.ISliderEvents_SinkHelper tmpSinkHelper = ((MSComctlLib.ISliderEvents_SinkHelper)(m_aEventSinkHelpers[iIndex]));
@@ -636,6 +647,7 @@ namespace MSComctlLib {
             remove {
                 lock (this) {
                     int iIndex = 0;
+                    if (m_aEventSinkHelpers == null) return;
                     int cnt = m_aEventSinkHelpers.Count;
                     while ((iIndex < cnt)) {
                         MSComctlLib.ISliderEvents_SinkHelper tmpSinkHelper = ((MSComctlLib.ISliderEvents_SinkHelper)(m_aEventSinkHelpers[iIndex]));
@@ -673,6 +685,7 @@ namespace MSComctlLib {
             remove {
                 lock (this) {
                     int iIndex = 0;
+                    if (m_aEventSinkHelpers == null) return;
                     int cnt = m_aEventSinkHelpers.Count;
                     while ((iIndex < cnt)) {
                         MSComctlLib.ISliderEvents_SinkHelper tmpSinkHelper = ((MSComctlLib.ISliderEvents_SinkHelper)(m_aEventSinkHelpers[iIndex]));
@@ -710,6 +723,7 @@ namespace MSComctlLib {
             remove {
                 lock (this) {
                     int iIndex = 0;
+                    if (m_aEventSinkHelpers == null) return;
                     int cnt = m_aEventSinkHelpers.Count;
                     while ((iIndex < cnt)) {
                         MSComctlLib.ISliderEvents_SinkHelper tmpSinkHelper = ((MSComctlLib.ISliderEvents_SinkHelper)(m_aEventSinkHelpers[iIndex]));
@@ -747,6 +761,7 @@ namespace MSComctlLib {
             remove {
                 lock (this) {
                     int iIndex = 0;
+                    if (m_aEventSinkHelpers == null) return;
                     int cnt = m_aEventSinkHelpers.Count;
                     while ((iIndex < cnt)) {
                         MSComctlLib.ISliderEvents_SinkHelper tmpSinkHelper = ((MSComctlLib.ISliderEvents_SinkHelper)(m_aEventSinkHelpers[iIndex]));

@@ -198,6 +198,7 @@ namespace MSComctlLib {
         public void remove_OLEDragDrop(IStatusBarEvents_OLEDragDropEventHandler handler) {
             Monitor.Enter(this);
             try {
+                if (m_aEventSinkHelpers == null) return;
                 // The count is read before anything is removed, so a value of 1 means the list is
                 // empty once the match is taken out. After RemoveAt the captured count no longer
                 // matches the shorter list, which is why the loop ends at the break.
@@ -254,6 +255,7 @@ namespace MSComctlLib {
         public void remove_OLEDragOver(IStatusBarEvents_OLEDragOverEventHandler handler) {
             Monitor.Enter(this);
             try {
+                if (m_aEventSinkHelpers == null) return;
                 int count = m_aEventSinkHelpers.Count;
                 for (int i = 0; i < count; i++) {
                     IStatusBarEvents_SinkHelper helper = (IStatusBarEvents_SinkHelper)m_aEventSinkHelpers[i];
@@ -293,6 +295,7 @@ namespace MSComctlLib {
         public void remove_OLECompleteDrag(IStatusBarEvents_OLECompleteDragEventHandler handler) {
             Monitor.Enter(this);
             try {
+                if (m_aEventSinkHelpers == null) return;
                 int count = m_aEventSinkHelpers.Count;
                 for (int i = 0; i < count; i++) {
                     IStatusBarEvents_SinkHelper helper = (IStatusBarEvents_SinkHelper)m_aEventSinkHelpers[i];
@@ -332,6 +335,7 @@ namespace MSComctlLib {
         public void remove_OLESetData(IStatusBarEvents_OLESetDataEventHandler handler) {
             Monitor.Enter(this);
             try {
+                if (m_aEventSinkHelpers == null) return;
                 int count = m_aEventSinkHelpers.Count;
                 for (int i = 0; i < count; i++) {
                     IStatusBarEvents_SinkHelper helper = (IStatusBarEvents_SinkHelper)m_aEventSinkHelpers[i];
@@ -371,6 +375,7 @@ namespace MSComctlLib {
         public void remove_OLEGiveFeedback(IStatusBarEvents_OLEGiveFeedbackEventHandler handler) {
             Monitor.Enter(this);
             try {
+                if (m_aEventSinkHelpers == null) return;
                 int count = m_aEventSinkHelpers.Count;
                 for (int i = 0; i < count; i++) {
                     IStatusBarEvents_SinkHelper helper = (IStatusBarEvents_SinkHelper)m_aEventSinkHelpers[i];
@@ -410,6 +415,7 @@ namespace MSComctlLib {
         public void remove_OLEStartDrag(IStatusBarEvents_OLEStartDragEventHandler handler) {
             Monitor.Enter(this);
             try {
+                if (m_aEventSinkHelpers == null) return;
                 int count = m_aEventSinkHelpers.Count;
                 for (int i = 0; i < count; i++) {
                     IStatusBarEvents_SinkHelper helper = (IStatusBarEvents_SinkHelper)m_aEventSinkHelpers[i];
@@ -449,6 +455,7 @@ namespace MSComctlLib {
         public void remove_DblClick(IStatusBarEvents_DblClickEventHandler handler) {
             Monitor.Enter(this);
             try {
+                if (m_aEventSinkHelpers == null) return;
                 int count = m_aEventSinkHelpers.Count;
                 for (int i = 0; i < count; i++) {
                     IStatusBarEvents_SinkHelper helper = (IStatusBarEvents_SinkHelper)m_aEventSinkHelpers[i];
@@ -488,6 +495,7 @@ namespace MSComctlLib {
         public void remove_Click(IStatusBarEvents_ClickEventHandler handler) {
             Monitor.Enter(this);
             try {
+                if (m_aEventSinkHelpers == null) return;
                 int count = m_aEventSinkHelpers.Count;
                 for (int i = 0; i < count; i++) {
                     IStatusBarEvents_SinkHelper helper = (IStatusBarEvents_SinkHelper)m_aEventSinkHelpers[i];
@@ -527,6 +535,7 @@ namespace MSComctlLib {
         public void remove_MouseUp(IStatusBarEvents_MouseUpEventHandler handler) {
             Monitor.Enter(this);
             try {
+                if (m_aEventSinkHelpers == null) return;
                 int count = m_aEventSinkHelpers.Count;
                 for (int i = 0; i < count; i++) {
                     IStatusBarEvents_SinkHelper helper = (IStatusBarEvents_SinkHelper)m_aEventSinkHelpers[i];
@@ -566,6 +575,7 @@ namespace MSComctlLib {
         public void remove_MouseMove(IStatusBarEvents_MouseMoveEventHandler handler) {
             Monitor.Enter(this);
             try {
+                if (m_aEventSinkHelpers == null) return;
                 int count = m_aEventSinkHelpers.Count;
                 for (int i = 0; i < count; i++) {
                     IStatusBarEvents_SinkHelper helper = (IStatusBarEvents_SinkHelper)m_aEventSinkHelpers[i];
@@ -605,6 +615,7 @@ namespace MSComctlLib {
         public void remove_MouseDown(IStatusBarEvents_MouseDownEventHandler handler) {
             Monitor.Enter(this);
             try {
+                if (m_aEventSinkHelpers == null) return;
                 int count = m_aEventSinkHelpers.Count;
                 for (int i = 0; i < count; i++) {
                     IStatusBarEvents_SinkHelper helper = (IStatusBarEvents_SinkHelper)m_aEventSinkHelpers[i];
@@ -644,6 +655,7 @@ namespace MSComctlLib {
         public void remove_PanelDblClick(IStatusBarEvents_PanelDblClickEventHandler handler) {
             Monitor.Enter(this);
             try {
+                if (m_aEventSinkHelpers == null) return;
                 int count = m_aEventSinkHelpers.Count;
                 for (int i = 0; i < count; i++) {
                     IStatusBarEvents_SinkHelper helper = (IStatusBarEvents_SinkHelper)m_aEventSinkHelpers[i];
@@ -683,6 +695,7 @@ namespace MSComctlLib {
         public void remove_PanelClick(IStatusBarEvents_PanelClickEventHandler handler) {
             Monitor.Enter(this);
             try {
+                if (m_aEventSinkHelpers == null) return;
                 int count = m_aEventSinkHelpers.Count;
                 for (int i = 0; i < count; i++) {
                     IStatusBarEvents_SinkHelper helper = (IStatusBarEvents_SinkHelper)m_aEventSinkHelpers[i];

@@ -453,6 +453,7 @@ namespace MSComctlLib {
             System.Threading.Monitor.Enter(this);
             try
             {
+                if (m_aEventSinkHelpers == null) return;
                 // The count is read once before the loop. It stays valid because the loop returns
                 // immediately after its only RemoveAt, so the shrunken list is never indexed.
                 int eventCount = m_aEventSinkHelpers.Count;
@@ -526,6 +527,7 @@ namespace MSComctlLib {
             System.Threading.Monitor.Enter(this);
             try
             {
+                if (m_aEventSinkHelpers == null) return;
                 int eventCount = m_aEventSinkHelpers.Count;
                 int index = 0;
                 for (
@@ -588,6 +590,7 @@ namespace MSComctlLib {
             System.Threading.Monitor.Enter(this);
             try
             {
+                if (m_aEventSinkHelpers == null) return;
                 int eventCount = m_aEventSinkHelpers.Count;
                 int index = 0;
                 for (
@@ -649,6 +652,7 @@ namespace MSComctlLib {
             System.Threading.Monitor.Enter(this);
             try
             {
+                if (m_aEventSinkHelpers == null) return;
                 int eventCount = m_aEventSinkHelpers.Count;
                 int index = 0;
                 for (
@@ -711,6 +715,7 @@ namespace MSComctlLib {
             System.Threading.Monitor.Enter(this);
             try
             {
+                if (m_aEventSinkHelpers == null) return;
                 int eventCount = m_aEventSinkHelpers.Count;
                 int index = 0;
                 for (
@@ -773,6 +778,7 @@ namespace MSComctlLib {
             System.Threading.Monitor.Enter(this);
             try
             {
+                if (m_aEventSinkHelpers == null) return;
                 int eventCount = m_aEventSinkHelpers.Count;
                 int index = 0;
                 for (
@@ -834,6 +840,7 @@ namespace MSComctlLib {
             System.Threading.Monitor.Enter(this);
             try
             {
+                if (m_aEventSinkHelpers == null) return;
                 int eventCount = m_aEventSinkHelpers.Count;
                 int index = 0;
                 for (
@@ -895,6 +902,7 @@ namespace MSComctlLib {
             System.Threading.Monitor.Enter(this);
             try
             {
+                if (m_aEventSinkHelpers == null) return;
                 int eventCount = m_aEventSinkHelpers.Count;
                 int index = 0;
                 for (
@@ -956,6 +964,7 @@ namespace MSComctlLib {
             System.Threading.Monitor.Enter(this);
             try
             {
+                if (m_aEventSinkHelpers == null) return;
                 int eventCount = m_aEventSinkHelpers.Count;
                 int index = 0;
                 for (
@@ -1017,6 +1026,7 @@ namespace MSComctlLib {
             System.Threading.Monitor.Enter(this);
             try
             {
+                if (m_aEventSinkHelpers == null) return;
                 int eventCount = m_aEventSinkHelpers.Count;
                 int index = 0;
                 for (
@@ -1078,6 +1088,7 @@ namespace MSComctlLib {
             System.Threading.Monitor.Enter(this);
             try
             {
+                if (m_aEventSinkHelpers == null) return;
                 int eventCount = m_aEventSinkHelpers.Count;
                 int index = 0;
                 for (
@@ -1139,6 +1150,7 @@ namespace MSComctlLib {
             System.Threading.Monitor.Enter(this);
             try
             {
+                if (m_aEventSinkHelpers == null) return;
                 int eventCount = m_aEventSinkHelpers.Count;
                 int index = 0;
                 for (

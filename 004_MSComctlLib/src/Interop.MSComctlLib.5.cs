@@ -271,6 +271,7 @@ namespace MSComctlLib
                 System.Threading.Monitor.Enter(this);
                 try
                 {
+                    if (this.m_aEventSinkHelpers == null) return;
                     int Count = this.m_aEventSinkHelpers.Count;
                     for (int i = 0; i < Count; i++)
                     {
@@ -336,6 +337,7 @@ namespace MSComctlLib
                 System.Threading.Monitor.Enter(this);
                 try
                 {
+                    if (this.m_aEventSinkHelpers == null) return;
                     int Count = this.m_aEventSinkHelpers.Count;
                     for (int i = 0; i < Count; i++)
                     {
@@ -391,6 +393,7 @@ namespace MSComctlLib
                 System.Threading.Monitor.Enter(this);
                 try
                 {
+                    if (this.m_aEventSinkHelpers == null) return;
                     int Count = this.m_aEventSinkHelpers.Count;
                     for (int i = 0; i < Count; i++)
                     {
@@ -446,6 +449,7 @@ namespace MSComctlLib
                 System.Threading.Monitor.Enter(this);
                 try
                 {
+                    if (this.m_aEventSinkHelpers == null) return;
                     int Count = this.m_aEventSinkHelpers.Count;
                     for (int i = 0; i < Count; i++)
                     {
@@ -501,6 +505,7 @@ namespace MSComctlLib
                 System.Threading.Monitor.Enter(this);
                 try
                 {
+                    if (this.m_aEventSinkHelpers == null) return;
                     int Count = this.m_aEventSinkHelpers.Count;
                     for (int i = 0; i < Count; i++)
                     {
@@ -557,6 +562,7 @@ namespace MSComctlLib
                 System.Threading.Monitor.Enter(this);
                 try
                 {
+                    if (this.m_aEventSinkHelpers == null) return;
                     int Count = this.m_aEventSinkHelpers.Count;
                     for (int i = 0; i < Count; i++)
                     {
@@ -613,6 +619,7 @@ namespace MSComctlLib
                 System.Threading.Monitor.Enter(this);
                 try
                 {
+                    if (this.m_aEventSinkHelpers == null) return;
                     int Count = this.m_aEventSinkHelpers.Count;
                     for (int i = 0; i < Count; i++)
                     {
@@ -668,6 +675,7 @@ namespace MSComctlLib
                 System.Threading.Monitor.Enter(this);
                 try
                 {
+                    if (this.m_aEventSinkHelpers == null) return;
                     int Count = this.m_aEventSinkHelpers.Count;
                     for (int i = 0; i < Count; i++)
                     {
@@ -723,6 +731,7 @@ namespace MSComctlLib
                 System.Threading.Monitor.Enter(this);
                 try
                 {
+                    if (this.m_aEventSinkHelpers == null) return;
                     int Count = this.m_aEventSinkHelpers.Count;
                     for (int i = 0; i < Count; i++)
                     {
@@ -778,6 +787,7 @@ namespace MSComctlLib
                 System.Threading.Monitor.Enter(this);
                 try
                 {
+                    if (this.m_aEventSinkHelpers == null) return;
                     int Count = this.m_aEventSinkHelpers.Count;
                     for (int i = 0; i < Count; i++)
                     {
@@ -833,6 +843,7 @@ namespace MSComctlLib
                 System.Threading.Monitor.Enter(this);
                 try
                 {
+                    if (this.m_aEventSinkHelpers == null) return;
                     int Count = this.m_aEventSinkHelpers.Count;
                     for (int i = 0; i < Count; i++)
                     {
@@ -888,6 +899,7 @@ namespace MSComctlLib
                 System.Threading.Monitor.Enter(this);
                 try
                 {
+                    if (this.m_aEventSinkHelpers == null) return;
                     int Count = this.m_aEventSinkHelpers.Count;
                     for (int i = 0; i < Count; i++)
                     {
@@ -943,6 +955,7 @@ namespace MSComctlLib
                 System.Threading.Monitor.Enter(this);
                 try
                 {
+                    if (this.m_aEventSinkHelpers == null) return;
                     int Count = this.m_aEventSinkHelpers.Count;
                     for (int i = 0; i < Count; i++)
                     {
@@ -998,6 +1011,7 @@ namespace MSComctlLib
                 System.Threading.Monitor.Enter(this);
                 try
                 {
+                    if (this.m_aEventSinkHelpers == null) return;
                     int Count = this.m_aEventSinkHelpers.Count;
                     for (int i = 0; i < Count; i++)
                     {

@@ -95,6 +95,7 @@ namespace MSComctlLib {
         public void remove_ButtonDropDown(MSComctlLib.IToolbarEvents_ButtonDropDownEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
+                if (this.m_aEventSinkHelpers == null) return;
                 // The count is taken before any removal; the check after RemoveAt relies on it
                 // being the old count.
                 int numItems = this.m_aEventSinkHelpers.Count;
@@ -160,6 +161,7 @@ namespace MSComctlLib {
         public void remove_ButtonMenuClick(MSComctlLib.IToolbarEvents_ButtonMenuClickEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
+                if (this.m_aEventSinkHelpers == null) return;
                 int numItems = this.m_aEventSinkHelpers.Count;
                 int i = 0;
                 if ((i < numItems)) {
@@ -214,6 +216,7 @@ namespace MSComctlLib {
         public void remove_OLEDragDrop(MSComctlLib.IToolbarEvents_OLEDragDropEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
+                if (this.m_aEventSinkHelpers == null) return;
                 int numItems = this.m_aEventSinkHelpers.Count;
                 int i = 0;
                 if ((i < numItems)) {
@@ -268,6 +271,7 @@ namespace MSComctlLib {
         public void remove_OLEDragOver(MSComctlLib.IToolbarEvents_OLEDragOverEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
+                if (this.m_aEventSinkHelpers == null) return;
                 int numItems = this.m_aEventSinkHelpers.Count;
                 int i = 0;
                 if ((i < numItems)) {
@@ -322,6 +326,7 @@ namespace MSComctlLib {
         public void remove_OLECompleteDrag(MSComctlLib.IToolbarEvents_OLECompleteDragEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
+                if (this.m_aEventSinkHelpers == null) return;
                 int numItems = this.m_aEventSinkHelpers.Count;
                 int i = 0;
                 if ((i < numItems)) {
@@ -376,6 +381,7 @@ namespace MSComctlLib {
         public void remove_OLESetData(MSComctlLib.IToolbarEvents_OLESetDataEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
+                if (this.m_aEventSinkHelpers == null) return;
                 int numItems = this.m_aEventSinkHelpers.Count;
                 int i = 0;
                 if ((i < numItems)) {
@@ -430,6 +436,7 @@ namespace MSComctlLib {
         public void remove_OLEGiveFeedback(MSComctlLib.IToolbarEvents_OLEGiveFeedbackEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
+                if (this.m_aEventSinkHelpers == null) return;
                 int numItems = this.m_aEventSinkHelpers.Count;
                 int i = 0;
                 if ((i < numItems)) {
@@ -484,6 +491,7 @@ namespace MSComctlLib {
         public void remove_OLEStartDrag(MSComctlLib.IToolbarEvents_OLEStartDragEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
+                if (this.m_aEventSinkHelpers == null) return;
                 int numItems = this.m_aEventSinkHelpers.Count;
                 int i = 0;
                 if ((i < numItems)) {
@@ -538,6 +546,7 @@ namespace MSComctlLib {
         public void remove_DblClick(MSComctlLib.IToolbarEvents_DblClickEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
+                if (this.m_aEventSinkHelpers == null) return;
                 int numItems = this.m_aEventSinkHelpers.Count;
                 int i = 0;
                 if ((i < numItems)) {
@@ -592,6 +601,7 @@ namespace MSComctlLib {
         public void remove_MouseUp(MSComctlLib.IToolbarEvents_MouseUpEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
+                if (this.m_aEventSinkHelpers == null) return;
                 int numItems = this.m_aEventSinkHelpers.Count;
                 int i = 0;
                 if ((i < numItems)) {
@@ -646,6 +656,7 @@ namespace MSComctlLib {
         public void remove_MouseMove(MSComctlLib.IToolbarEvents_MouseMoveEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
+                if (this.m_aEventSinkHelpers == null) return;
                 int numItems = this.m_aEventSinkHelpers.Count;
                 int i = 0;
                 if ((i < numItems)) {
@@ -700,6 +711,7 @@ namespace MSComctlLib {
         public void remove_MouseDown(MSComctlLib.IToolbarEvents_MouseDownEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
+                if (this.m_aEventSinkHelpers == null) return;
                 int numItems = this.m_aEventSinkHelpers.Count;
                 int i = 0;
                 if ((i < numItems)) {
@@ -754,6 +766,7 @@ namespace MSComctlLib {
         public void remove_Click(MSComctlLib.IToolbarEvents_ClickEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
+                if (this.m_aEventSinkHelpers == null) return;
                 int numItems = this.m_aEventSinkHelpers.Count;
                 int i = 0;
                 if ((i < numItems)) {
@@ -808,6 +821,7 @@ namespace MSComctlLib {
         public void remove_Change(MSComctlLib.IToolbarEvents_ChangeEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
+                if (this.m_aEventSinkHelpers == null) return;
                 int numItems = this.m_aEventSinkHelpers.Count;
                 int i = 0;
                 if ((i < numItems)) {
@@ -862,6 +876,7 @@ namespace MSComctlLib {
         public void remove_ButtonClick(MSComctlLib.IToolbarEvents_ButtonClickEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
+                if (this.m_aEventSinkHelpers == null) return;
                 int numItems = this.m_aEventSinkHelpers.Count;
                 int i = 0;
                 if ((i < numItems)) {

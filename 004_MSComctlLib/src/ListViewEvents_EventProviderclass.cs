@@ -69,6 +69,7 @@ namespace MSComctlLib
 		{
 			lock (this)
 			{
+				if (m_aEventSinkHelpers == null) return;
 				int aUBnd = m_aEventSinkHelpers.Count;
 				int aCount;
 				// The bound is fixed before the loop while RemoveAt shrinks the list. This only
@@ -124,6 +125,7 @@ namespace MSComctlLib
 		{
 			lock (this)
 			{
+				if (m_aEventSinkHelpers == null) return;
 				int aUBnd = m_aEventSinkHelpers.Count;
 				int aCount;
 				for(aCount=0;aCount<aUBnd;aCount=aCount+1)
@@ -168,6 +170,7 @@ namespace MSComctlLib
 		{
 			lock (this)
 			{
+				if (m_aEventSinkHelpers == null) return;
 				int aUBnd = m_aEventSinkHelpers.Count;
 				int aCount;
 				for(aCount=0;aCount<aUBnd;aCount=aCount+1)
@@ -212,6 +215,7 @@ namespace MSComctlLib
 		{
 			lock (this)
 			{
+				if (m_aEventSinkHelpers == null) return;
 				int aUBnd = m_aEventSinkHelpers.Count;
 				int aCount;
 				for(aCount=0;aCount<aUBnd;aCount=aCount+1)
@@ -256,6 +260,7 @@ namespace MSComctlLib
 		{
 			lock (this)
 			{
+				if (m_aEventSinkHelpers == null) return;
 				int aUBnd = m_aEventSinkHelpers.Count;
 				int aCount;
 				for(aCount=0;aCount<aUBnd;aCount=aCount+1)
@@ -300,6 +305,7 @@ namespace MSComctlLib
 		{
 			lock (this)
 			{
+				if (m_aEventSinkHelpers == null) return;
 				int aUBnd = m_aEventSinkHelpers.Count;
 				int aCount;
 				for(aCount=0;aCount<aUBnd;aCount=aCount+1)
@@ -344,6 +350,7 @@ namespace MSComctlLib
 		{
 			lock (this)
 			{
+				if (m_aEventSinkHelpers == null) return;
 				int aUBnd = m_aEventSinkHelpers.Count;
 				int aCount;
 				for(aCount=0;aCount<aUBnd;aCount=aCount+1)
@@ -388,6 +395,7 @@ namespace MSComctlLib
 		{
 			lock (this)
 			{
+				if (m_aEventSinkHelpers == null) return;
 				int aUBnd = m_aEventSinkHelpers.Count;
 				int aCount;
 				for(aCount=0;aCount<aUBnd;aCount=aCount+1)
@@ -432,6 +440,7 @@ namespace MSComctlLib
 		{
 			lock (this)
 			{
+				if (m_aEventSinkHelpers == null) return;
 				int aUBnd = m_aEventSinkHelpers.Count;
 				int aCount;
 				for(aCount=0;aCount<aUBnd;aCount=aCount+1)
@@ -476,6 +485,7 @@ namespace MSComctlLib
 		{
 			lock (this)
 			{
+				if (m_aEventSinkHelpers == null) return;
 				int aUBnd = m_aEventSinkHelpers.Count;
 				int aCount;
 				for(aCount=0;aCount<aUBnd;aCount=aCount+1)
@@ -520,6 +530,7 @@ namespace MSComctlLib
 		{
 			lock (this)
 			{
+				if (m_aEventSinkHelpers == null) return;
 				int aUBnd = m_aEventSinkHelpers.Count;
 				int aCount;
 				for(aCount=0;aCount<aUBnd;aCount=aCount+1)
@@ -564,6 +575,7 @@ namespace MSComctlLib
 		{
 			lock (this)
 			{
+				if (m_aEventSinkHelpers == null) return;
 				int aUBnd = m_aEventSinkHelpers.Count;
 				int aCount;
 				for(aCount=0;aCount<aUBnd;aCount=aCount+1)
@@ -608,6 +620,7 @@ namespace MSComctlLib
 		{
 			lock (this)
 			{
+				if (m_aEventSinkHelpers == null) return;
 				int aUBnd = m_aEventSinkHelpers.Count;
 				int aCount;
 				for(aCount=0;aCount<aUBnd;aCount=aCount+1)
@@ -652,6 +665,7 @@ namespace MSComctlLib
 		{
 			lock (this)
 			{
+				if (m_aEventSinkHelpers == null) return;
 				int aUBnd = m_aEventSinkHelpers.Count;
 				int aCount;
 				for(aCount=0;aCount<aUBnd;aCount=aCount+1)
@@ -696,6 +710,7 @@ namespace MSComctlLib
 		{
 			lock (this)
 			{
+				if (m_aEventSinkHelpers == null) return;
 				int aUBnd = m_aEventSinkHelpers.Count;
 				int aCount;
 				for(aCount=0;aCount<aUBnd;aCount=aCount+1)
@@ -740,6 +755,7 @@ namespace MSComctlLib
 		{
 			lock (this)
 			{
+				if (m_aEventSinkHelpers == null) return;
 				int aUBnd = m_aEventSinkHelpers.Count;
 				int aCount;
 				for(aCount=0;aCount<aUBnd;aCount=aCount+1)
@@ -784,6 +800,7 @@ namespace MSComctlLib
 		{
 			lock (this)
 			{
+				if (m_aEventSinkHelpers == null) return;
 				int aUBnd = m_aEventSinkHelpers.Count;
 				int aCount;
 				for(aCount=0;aCount<aUBnd;aCount=aCount+1)
@@ -828,6 +845,7 @@ namespace MSComctlLib
 		{
 			lock (this)
 			{
+				if (m_aEventSinkHelpers == null) return;
 				int aUBnd = m_aEventSinkHelpers.Count;
 				int aCount;
 				for(aCount=0;aCount<aUBnd;aCount=aCount+1)
@@ -872,6 +890,7 @@ namespace MSComctlLib
 		{
 			lock (this)
 			{
+				if (m_aEventSinkHelpers == null) return;
 				int aUBnd = m_aEventSinkHelpers.Count;
 				int aCount;
 				for(aCount=0;aCount<aUBnd;aCount=aCount+1)

@@ -32,6 +32,8 @@ public class EventProviderTests
         {
             var first = new Recorder(ev.EventHandlerType);
             var second = new Recorder(ev.EventHandlerType);
+            // Removing a handler while none is connected (before the first add, after the last remove) changes nothing.
+            ev.RemoveEventHandler(provider, first.Handler);
             ev.AddEventHandler(provider, first.Handler);
             int firstCookie = Assert.Single(control.Sinks(iid)).Key;
             ev.AddEventHandler(provider, second.Handler);
