@@ -25,11 +25,11 @@ namespace AxMSForms
 		/// </summary>
 		public virtual void Zoom(ref short percent)
 		{
-			var event_r = new AxMSForms.OptionFrameEvents_ZoomEvent(percent);
-			parent.RaiseOnZoomEvent(parent, event_r);
+			var e = new AxMSForms.OptionFrameEvents_ZoomEvent(percent);
+			parent.RaiseOnZoomEvent(parent, e);
 			// Without this copy-back a handler's change to percent would be lost, because the
 			// event object holds its own copy of the short.
-			percent = event_r.percent;
+			percent = e.percent;
 		}
 		/// <summary>
 		/// No copy-back is needed here; the return holders are shared with the handler, so its
@@ -37,36 +37,36 @@ namespace AxMSForms
 		/// </summary>
 		public virtual void Scroll(MSForms.fmScrollAction actionX, MSForms.fmScrollAction actionY, float requestDx, float requestDy, MSForms.ReturnSingle actualDx, MSForms.ReturnSingle actualDy)
 		{
-			var event_r = new AxMSForms.OptionFrameEvents_ScrollEvent(actionX, actionY, requestDx, requestDy, actualDx, actualDy);
-			parent.RaiseOnScrollEvent(parent, event_r);
+			var e = new AxMSForms.OptionFrameEvents_ScrollEvent(actionX, actionY, requestDx, requestDy, actualDx, actualDy);
+			parent.RaiseOnScrollEvent(parent, e);
 		}
 		public virtual void RemoveControl(MSForms.Control control)
 		{
-			var event_r = new AxMSForms.OptionFrameEvents_RemoveControlEvent(control);
-			parent.RaiseOnRemoveControl(parent, event_r);
+			var e = new AxMSForms.OptionFrameEvents_RemoveControlEvent(control);
+			parent.RaiseOnRemoveControl(parent, e);
 		}
 		public virtual void MouseUp(short button, short shift, float x, float y)
 		{
-			var event_r = new AxMSForms.OptionFrameEvents_MouseUpEvent(button, shift, x, y);
-			parent.RaiseOnMouseUpEvent(parent, event_r);
+			var e = new AxMSForms.OptionFrameEvents_MouseUpEvent(button, shift, x, y);
+			parent.RaiseOnMouseUpEvent(parent, e);
 		}
 		public virtual void MouseMove(short button, short shift, float x, float y)
 		{
-			var event_r = new AxMSForms.OptionFrameEvents_MouseMoveEvent(button, shift, x, y);
-			parent.RaiseOnMouseMoveEvent(parent, event_r);
+			var e = new AxMSForms.OptionFrameEvents_MouseMoveEvent(button, shift, x, y);
+			parent.RaiseOnMouseMoveEvent(parent, e);
 		}
 		public virtual void MouseDown(short button, short shift, float x, float y)
 		{
-			var event_r = new AxMSForms.OptionFrameEvents_MouseDownEvent(button, shift, x, y);
-			parent.RaiseOnMouseDownEvent(parent, event_r);
+			var e = new AxMSForms.OptionFrameEvents_MouseDownEvent(button, shift, x, y);
+			parent.RaiseOnMouseDownEvent(parent, e);
 		}
 		/// <summary>
 		/// Layout and Click carry no data, so an empty EventArgs is raised.
 		/// </summary>
 		public virtual void Layout()
 		{
-			var event_r = new EventArgs();
-			parent.RaiseOnLayoutEvent(parent, event_r);
+			var e = new EventArgs();
+			parent.RaiseOnLayoutEvent(parent, e);
 		}
 		/// <summary>
 		/// keyCode is a shared return holder, so a handler's change reaches the frame with no
@@ -74,18 +74,18 @@ namespace AxMSForms
 		/// </summary>
 		public virtual void KeyUp(MSForms.ReturnInteger keyCode, short shift)
 		{
-			var event_r = new AxMSForms.OptionFrameEvents_KeyUpEvent(keyCode, shift);
-			parent.RaiseOnKeyUpEvent(parent, event_r);
+			var e = new AxMSForms.OptionFrameEvents_KeyUpEvent(keyCode, shift);
+			parent.RaiseOnKeyUpEvent(parent, e);
 		}
 		public virtual void KeyPress(MSForms.ReturnInteger keyAscii)
 		{
-			var event_r = new AxMSForms.OptionFrameEvents_KeyPressEvent(keyAscii);
-			parent.RaiseOnKeyPressEvent(parent, event_r);
+			var e = new AxMSForms.OptionFrameEvents_KeyPressEvent(keyAscii);
+			parent.RaiseOnKeyPressEvent(parent, e);
 		}
 		public virtual void KeyDown(MSForms.ReturnInteger keyCode, short shift)
 		{
-			var event_r = new AxMSForms.OptionFrameEvents_KeyDownEvent(keyCode, shift);
-			parent.RaiseOnKeyDownEvent(parent, event_r);
+			var e = new AxMSForms.OptionFrameEvents_KeyDownEvent(keyCode, shift);
+			parent.RaiseOnKeyDownEvent(parent, e);
 		}
 		/// <summary>
 		/// Only description and cancelDisplay can send a handler's answer back; changes to the
@@ -93,18 +93,18 @@ namespace AxMSForms
 		/// </summary>
 		public virtual void Error(short number, MSForms.ReturnString description, int sCode, string source, string helpFile, int helpContext, MSForms.ReturnBoolean cancelDisplay)
 		{
-			var event_r = new AxMSForms.OptionFrameEvents_ErrorEvent(number, description, sCode, source, helpFile, helpContext, cancelDisplay);
-			parent.RaiseOnError(parent, event_r);
+			var e = new AxMSForms.OptionFrameEvents_ErrorEvent(number, description, sCode, source, helpFile, helpContext, cancelDisplay);
+			parent.RaiseOnError(parent, e);
 		}
 		public virtual void DblClick(MSForms.ReturnBoolean cancel)
 		{
-			var event_r = new AxMSForms.OptionFrameEvents_DblClickEvent(cancel);
-			parent.RaiseOnDblClick(parent, event_r);
+			var e = new AxMSForms.OptionFrameEvents_DblClickEvent(cancel);
+			parent.RaiseOnDblClick(parent, e);
 		}
 		public virtual void Click()
 		{
-			var event_r = new EventArgs();
-			parent.RaiseOnClickEvent(parent, event_r);
+			var e = new EventArgs();
+			parent.RaiseOnClickEvent(parent, e);
 		}
 		/// <summary>
 		/// cancel and effect are shared holders, so handlers can refuse the drop or set its effect
@@ -112,8 +112,8 @@ namespace AxMSForms
 		/// </summary>
 		public virtual void BeforeDropOrPaste(MSForms.ReturnBoolean cancel, MSForms.Control control, MSForms.fmAction action, MSForms.DataObject data, float x, float y, MSForms.ReturnEffect effect, short shift)
 		{
-			var event_r = new AxMSForms.OptionFrameEvents_BeforeDropOrPasteEvent(cancel, control, action, data, x, y, effect, shift);
-			parent.RaiseOnBeforeDropOrPaste(parent, event_r);
+			var e = new AxMSForms.OptionFrameEvents_BeforeDropOrPasteEvent(cancel, control, action, data, x, y, effect, shift);
+			parent.RaiseOnBeforeDropOrPaste(parent, e);
 		}
 		/// <summary>
 		/// Raised repeatedly while dragging; handlers set cancel or effect on the shared holders to
@@ -121,13 +121,13 @@ namespace AxMSForms
 		/// </summary>
 		public virtual void BeforeDragOver(MSForms.ReturnBoolean cancel, MSForms.Control control, MSForms.DataObject data, float x, float y, MSForms.fmDragState state, MSForms.ReturnEffect effect, short shift)
 		{
-			var event_r = new AxMSForms.OptionFrameEvents_BeforeDragOverEvent(cancel, control, data, x, y, state, effect, shift);
-			parent.RaiseOnBeforeDragOver(parent, event_r);
+			var e = new AxMSForms.OptionFrameEvents_BeforeDragOverEvent(cancel, control, data, x, y, state, effect, shift);
+			parent.RaiseOnBeforeDragOver(parent, e);
 		}
 		public virtual void AddControl(MSForms.Control control)
 		{
-			var event_r = new AxMSForms.OptionFrameEvents_AddControlEvent(control);
-			parent.RaiseOnAddControl(parent, event_r);
+			var e = new AxMSForms.OptionFrameEvents_AddControlEvent(control);
+			parent.RaiseOnAddControl(parent, e);
 		}
 	}
 }

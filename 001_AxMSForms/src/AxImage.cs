@@ -22,21 +22,21 @@ namespace AxMSForms {
         
         private AxHost.ConnectionPointCookie cookie;
         
-        private AxMSForms.ImageEvents_MouseUpEventHandler MouseUpEventEvent;
+        private AxMSForms.ImageEvents_MouseUpEventHandler onMouseUpEvent;
         
-        private AxMSForms.ImageEvents_MouseMoveEventHandler MouseMoveEventEvent;
+        private AxMSForms.ImageEvents_MouseMoveEventHandler onMouseMoveEvent;
         
-        private AxMSForms.ImageEvents_MouseDownEventHandler MouseDownEventEvent;
+        private AxMSForms.ImageEvents_MouseDownEventHandler onMouseDownEvent;
         
-        private AxMSForms.ImageEvents_ErrorEventHandler ErrorEvent;
+        private AxMSForms.ImageEvents_ErrorEventHandler onError;
         
-        private AxMSForms.ImageEvents_DblClickEventHandler DblClickEvent;
+        private AxMSForms.ImageEvents_DblClickEventHandler onDblClick;
         
-        private System.EventHandler ClickEventEvent;
+        private System.EventHandler onClickEvent;
         
-        private AxMSForms.ImageEvents_BeforeDropOrPasteEventHandler BeforeDropOrPasteEvent;
+        private AxMSForms.ImageEvents_BeforeDropOrPasteEventHandler onBeforeDropOrPaste;
         
-        private AxMSForms.ImageEvents_BeforeDragOverEventHandler BeforeDragOverEvent;
+        private AxMSForms.ImageEvents_BeforeDragOverEventHandler onBeforeDragOver;
         
         /// <summary>
         /// Only the class id is passed here. The control itself is created later by the hosting
@@ -319,55 +319,55 @@ namespace AxMSForms {
         public event AxMSForms.ImageEvents_MouseUpEventHandler MouseUpEvent {
             [MethodImpl(MethodImplOptions.Synchronized)]
             add {
-                this.MouseUpEventEvent = ((AxMSForms.ImageEvents_MouseUpEventHandler)(System.Delegate.Combine(this.MouseUpEventEvent, value)));
+                this.onMouseUpEvent = ((AxMSForms.ImageEvents_MouseUpEventHandler)(System.Delegate.Combine(this.onMouseUpEvent, value)));
             }
             [MethodImpl(MethodImplOptions.Synchronized)]
             remove {
-                this.MouseUpEventEvent = ((AxMSForms.ImageEvents_MouseUpEventHandler)(System.Delegate.Remove(this.MouseUpEventEvent, value)));
+                this.onMouseUpEvent = ((AxMSForms.ImageEvents_MouseUpEventHandler)(System.Delegate.Remove(this.onMouseUpEvent, value)));
             }
         }
         
         public event AxMSForms.ImageEvents_MouseMoveEventHandler MouseMoveEvent {
             [MethodImpl(MethodImplOptions.Synchronized)]
             add {
-                this.MouseMoveEventEvent = ((AxMSForms.ImageEvents_MouseMoveEventHandler)(System.Delegate.Combine(this.MouseMoveEventEvent, value)));
+                this.onMouseMoveEvent = ((AxMSForms.ImageEvents_MouseMoveEventHandler)(System.Delegate.Combine(this.onMouseMoveEvent, value)));
             }
             [MethodImpl(MethodImplOptions.Synchronized)]
             remove {
-                this.MouseMoveEventEvent = ((AxMSForms.ImageEvents_MouseMoveEventHandler)(System.Delegate.Remove(this.MouseMoveEventEvent, value)));
+                this.onMouseMoveEvent = ((AxMSForms.ImageEvents_MouseMoveEventHandler)(System.Delegate.Remove(this.onMouseMoveEvent, value)));
             }
         }
         
         public event AxMSForms.ImageEvents_MouseDownEventHandler MouseDownEvent {
             [MethodImpl(MethodImplOptions.Synchronized)]
             add {
-                this.MouseDownEventEvent = ((AxMSForms.ImageEvents_MouseDownEventHandler)(System.Delegate.Combine(this.MouseDownEventEvent, value)));
+                this.onMouseDownEvent = ((AxMSForms.ImageEvents_MouseDownEventHandler)(System.Delegate.Combine(this.onMouseDownEvent, value)));
             }
             [MethodImpl(MethodImplOptions.Synchronized)]
             remove {
-                this.MouseDownEventEvent = ((AxMSForms.ImageEvents_MouseDownEventHandler)(System.Delegate.Remove(this.MouseDownEventEvent, value)));
+                this.onMouseDownEvent = ((AxMSForms.ImageEvents_MouseDownEventHandler)(System.Delegate.Remove(this.onMouseDownEvent, value)));
             }
         }
         
         public event AxMSForms.ImageEvents_ErrorEventHandler Error {
             [MethodImpl(MethodImplOptions.Synchronized)]
             add {
-                this.ErrorEvent = ((AxMSForms.ImageEvents_ErrorEventHandler)(System.Delegate.Combine(this.ErrorEvent, value)));
+                this.onError = ((AxMSForms.ImageEvents_ErrorEventHandler)(System.Delegate.Combine(this.onError, value)));
             }
             [MethodImpl(MethodImplOptions.Synchronized)]
             remove {
-                this.ErrorEvent = ((AxMSForms.ImageEvents_ErrorEventHandler)(System.Delegate.Remove(this.ErrorEvent, value)));
+                this.onError = ((AxMSForms.ImageEvents_ErrorEventHandler)(System.Delegate.Remove(this.onError, value)));
             }
         }
         
         public event AxMSForms.ImageEvents_DblClickEventHandler DblClick {
             [MethodImpl(MethodImplOptions.Synchronized)]
             add {
-                this.DblClickEvent = ((AxMSForms.ImageEvents_DblClickEventHandler)(System.Delegate.Combine(this.DblClickEvent, value)));
+                this.onDblClick = ((AxMSForms.ImageEvents_DblClickEventHandler)(System.Delegate.Combine(this.onDblClick, value)));
             }
             [MethodImpl(MethodImplOptions.Synchronized)]
             remove {
-                this.DblClickEvent = ((AxMSForms.ImageEvents_DblClickEventHandler)(System.Delegate.Remove(this.DblClickEvent, value)));
+                this.onDblClick = ((AxMSForms.ImageEvents_DblClickEventHandler)(System.Delegate.Remove(this.onDblClick, value)));
             }
         }
         
@@ -378,33 +378,33 @@ namespace AxMSForms {
         public event System.EventHandler ClickEvent {
             [MethodImpl(MethodImplOptions.Synchronized)]
             add {
-                this.ClickEventEvent = ((System.EventHandler)(System.Delegate.Combine(this.ClickEventEvent, value)));
+                this.onClickEvent = ((System.EventHandler)(System.Delegate.Combine(this.onClickEvent, value)));
             }
             [MethodImpl(MethodImplOptions.Synchronized)]
             remove {
-                this.ClickEventEvent = ((System.EventHandler)(System.Delegate.Remove(this.ClickEventEvent, value)));
+                this.onClickEvent = ((System.EventHandler)(System.Delegate.Remove(this.onClickEvent, value)));
             }
         }
         
         public event AxMSForms.ImageEvents_BeforeDropOrPasteEventHandler BeforeDropOrPaste {
             [MethodImpl(MethodImplOptions.Synchronized)]
             add {
-                this.BeforeDropOrPasteEvent = ((AxMSForms.ImageEvents_BeforeDropOrPasteEventHandler)(System.Delegate.Combine(this.BeforeDropOrPasteEvent, value)));
+                this.onBeforeDropOrPaste = ((AxMSForms.ImageEvents_BeforeDropOrPasteEventHandler)(System.Delegate.Combine(this.onBeforeDropOrPaste, value)));
             }
             [MethodImpl(MethodImplOptions.Synchronized)]
             remove {
-                this.BeforeDropOrPasteEvent = ((AxMSForms.ImageEvents_BeforeDropOrPasteEventHandler)(System.Delegate.Remove(this.BeforeDropOrPasteEvent, value)));
+                this.onBeforeDropOrPaste = ((AxMSForms.ImageEvents_BeforeDropOrPasteEventHandler)(System.Delegate.Remove(this.onBeforeDropOrPaste, value)));
             }
         }
         
         public event AxMSForms.ImageEvents_BeforeDragOverEventHandler BeforeDragOver {
             [MethodImpl(MethodImplOptions.Synchronized)]
             add {
-                this.BeforeDragOverEvent = ((AxMSForms.ImageEvents_BeforeDragOverEventHandler)(System.Delegate.Combine(this.BeforeDragOverEvent, value)));
+                this.onBeforeDragOver = ((AxMSForms.ImageEvents_BeforeDragOverEventHandler)(System.Delegate.Combine(this.onBeforeDragOver, value)));
             }
             [MethodImpl(MethodImplOptions.Synchronized)]
             remove {
-                this.BeforeDragOverEvent = ((AxMSForms.ImageEvents_BeforeDragOverEventHandler)(System.Delegate.Remove(this.BeforeDragOverEvent, value)));
+                this.onBeforeDragOver = ((AxMSForms.ImageEvents_BeforeDragOverEventHandler)(System.Delegate.Remove(this.onBeforeDragOver, value)));
             }
         }
         
@@ -454,20 +454,20 @@ namespace AxMSForms {
         /// AxImage, not the multicaster.
         /// </summary>
         internal void RaiseOnMouseUpEvent(object sender, AxMSForms.ImageEvents_MouseUpEvent e) {
-            if ((this.MouseUpEventEvent != null)) {
-                this.MouseUpEventEvent(sender, e);
+            if ((this.onMouseUpEvent != null)) {
+                this.onMouseUpEvent(sender, e);
             }
         }
         
         internal void RaiseOnMouseMoveEvent(object sender, AxMSForms.ImageEvents_MouseMoveEvent e) {
-            if ((this.MouseMoveEventEvent != null)) {
-                this.MouseMoveEventEvent(sender, e);
+            if ((this.onMouseMoveEvent != null)) {
+                this.onMouseMoveEvent(sender, e);
             }
         }
         
         internal void RaiseOnMouseDownEvent(object sender, AxMSForms.ImageEvents_MouseDownEvent e) {
-            if ((this.MouseDownEventEvent != null)) {
-                this.MouseDownEventEvent(sender, e);
+            if ((this.onMouseDownEvent != null)) {
+                this.onMouseDownEvent(sender, e);
             }
         }
         
@@ -476,8 +476,8 @@ namespace AxMSForms {
         /// reference, so a handler can set it to stop the control showing its own error.
         /// </summary>
         internal void RaiseOnError(object sender, AxMSForms.ImageEvents_ErrorEvent e) {
-            if ((this.ErrorEvent != null)) {
-                this.ErrorEvent(sender, e);
+            if ((this.onError != null)) {
+                this.onError(sender, e);
             }
         }
         
@@ -486,14 +486,14 @@ namespace AxMSForms {
         /// back to the control.
         /// </summary>
         internal void RaiseOnDblClick(object sender, AxMSForms.ImageEvents_DblClickEvent e) {
-            if ((this.DblClickEvent != null)) {
-                this.DblClickEvent(sender, e);
+            if ((this.onDblClick != null)) {
+                this.onDblClick(sender, e);
             }
         }
         
         internal void RaiseOnClickEvent(object sender, System.EventArgs e) {
-            if ((ClickEventEvent != null)) {
-                ClickEventEvent(sender, e);
+            if ((onClickEvent != null)) {
+                onClickEvent(sender, e);
             }
         }
         
@@ -502,8 +502,8 @@ namespace AxMSForms {
         /// whether the drop or paste goes ahead and with which effect.
         /// </summary>
         internal void RaiseOnBeforeDropOrPaste(object sender, AxMSForms.ImageEvents_BeforeDropOrPasteEvent e) {
-            if ((this.BeforeDropOrPasteEvent != null)) {
-                this.BeforeDropOrPasteEvent(sender, e);
+            if ((this.onBeforeDropOrPaste != null)) {
+                this.onBeforeDropOrPaste(sender, e);
             }
         }
         
@@ -512,8 +512,8 @@ namespace AxMSForms {
         /// entering, moving over and leaving apart.
         /// </summary>
         internal void RaiseOnBeforeDragOver(object sender, AxMSForms.ImageEvents_BeforeDragOverEvent e) {
-            if ((this.BeforeDragOverEvent != null)) {
-                this.BeforeDragOverEvent(sender, e);
+            if ((this.onBeforeDragOver != null)) {
+                this.onBeforeDragOver(sender, e);
             }
         }
     }

@@ -338,23 +338,23 @@ namespace AxMSForms
 
         private ConnectionPointCookie cookie;
 
-        private EventHandler ee;
+        private EventHandler onSpinDown;
 
-        private EventHandler ef;
+        private EventHandler onSpinUp;
 
-        private SpinbuttonEvents_KeyUpEventHandler eg;
+        private SpinbuttonEvents_KeyUpEventHandler onKeyUpEvent;
 
-        private SpinbuttonEvents_KeyPressEventHandler eh;
+        private SpinbuttonEvents_KeyPressEventHandler onKeyPressEvent;
 
-        private SpinbuttonEvents_KeyDownEventHandler ei;
+        private SpinbuttonEvents_KeyDownEventHandler onKeyDownEvent;
 
-        private SpinbuttonEvents_ErrorEventHandler ej;
+        private SpinbuttonEvents_ErrorEventHandler onError;
 
-        private EventHandler ek;
+        private EventHandler onChange;
 
-        private SpinbuttonEvents_BeforeDropOrPasteEventHandler el;
+        private SpinbuttonEvents_BeforeDropOrPasteEventHandler onBeforeDropOrPaste;
 
-        private SpinbuttonEvents_BeforeDragOverEventHandler em;
+        private SpinbuttonEvents_BeforeDragOverEventHandler onBeforeDragOver;
 
         /// <summary>
         /// The string passed to the base constructor must match the Clsid attribute above; AxHost
@@ -669,82 +669,82 @@ namespace AxMSForms
         public event EventHandler SpinDown
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
-            add { ee += value; }
+            add { onSpinDown += value; }
 
             [MethodImpl(MethodImplOptions.Synchronized)]
-            remove { ee -= value; }
+            remove { onSpinDown -= value; }
         }
 
         public event EventHandler SpinUp
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
-            add { ef += value; }
+            add { onSpinUp += value; }
 
             [MethodImpl(MethodImplOptions.Synchronized)]
-            remove { ef -= value; }
+            remove { onSpinUp -= value; }
         }
 
         public event SpinbuttonEvents_KeyUpEventHandler KeyUpEvent
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
-            add { eg += value; }
+            add { onKeyUpEvent += value; }
 
             [MethodImpl(MethodImplOptions.Synchronized)]
-            remove { eg -= value; }
+            remove { onKeyUpEvent -= value; }
         }
 
         public event SpinbuttonEvents_KeyPressEventHandler KeyPressEvent
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
-            add { eh += value; }
+            add { onKeyPressEvent += value; }
 
             [MethodImpl(MethodImplOptions.Synchronized)]
-            remove { eh -= value; }
+            remove { onKeyPressEvent -= value; }
         }
 
         public event SpinbuttonEvents_KeyDownEventHandler KeyDownEvent
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
-            add { ei += value; }
+            add { onKeyDownEvent += value; }
 
             [MethodImpl(MethodImplOptions.Synchronized)]
-            remove { ei -= value; }
+            remove { onKeyDownEvent -= value; }
         }
 
         public event SpinbuttonEvents_ErrorEventHandler Error
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
-            add { ej += value; }
+            add { onError += value; }
 
             [MethodImpl(MethodImplOptions.Synchronized)]
-            remove { ej -= value; }
+            remove { onError -= value; }
         }
 
         public event EventHandler Change
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
-            add { ek += value; }
+            add { onChange += value; }
 
             [MethodImpl(MethodImplOptions.Synchronized)]
-            remove { ek -= value; }
+            remove { onChange -= value; }
         }
 
         public event SpinbuttonEvents_BeforeDropOrPasteEventHandler BeforeDropOrPaste
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
-            add { el += value; }
+            add { onBeforeDropOrPaste += value; }
 
             [MethodImpl(MethodImplOptions.Synchronized)]
-            remove { el -= value; }
+            remove { onBeforeDropOrPaste -= value; }
         }
 
         public event SpinbuttonEvents_BeforeDragOverEventHandler BeforeDragOver
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
-            add { em += value; }
+            add { onBeforeDragOver += value; }
 
             [MethodImpl(MethodImplOptions.Synchronized)]
-            remove { em -= value; }
+            remove { onBeforeDragOver -= value; }
         }
 
         /// <summary>
@@ -802,74 +802,74 @@ namespace AxMSForms
         /// </summary>
         internal void RaiseOnSpinDown(object sender, EventArgs e)
         {
-            if (ee != null)
+            if (onSpinDown != null)
             {
                 // The sender is the AxSpinButton itself, not the underlying control.
-                ee(sender, e);
+                onSpinDown(sender, e);
             }
         }
 
         internal void RaiseOnSpinUp(object sender, EventArgs e)
         {
-            if (ef != null)
+            if (onSpinUp != null)
             {
-                ef(sender, e);
+                onSpinUp(sender, e);
             }
         }
 
         internal void RaiseOnKeyUpEvent(object sender, SpinbuttonEvents_KeyUpEvent e)
         {
-            if (eg != null)
+            if (onKeyUpEvent != null)
             {
-                eg(sender, e);
+                onKeyUpEvent(sender, e);
             }
         }
 
         internal void RaiseOnKeyPressEvent(object sender, SpinbuttonEvents_KeyPressEvent e)
         {
-            if (eh != null)
+            if (onKeyPressEvent != null)
             {
-                eh(sender, e);
+                onKeyPressEvent(sender, e);
             }
         }
 
         internal void RaiseOnKeyDownEvent(object sender, SpinbuttonEvents_KeyDownEvent e)
         {
-            if (ei != null)
+            if (onKeyDownEvent != null)
             {
-                ei(sender, e);
+                onKeyDownEvent(sender, e);
             }
         }
 
         internal void RaiseOnError(object sender, SpinbuttonEvents_ErrorEvent e)
         {
-            if (ej != null)
+            if (onError != null)
             {
-                ej(sender, e);
+                onError(sender, e);
             }
         }
 
         internal void RaiseOnChange(object sender, EventArgs e)
         {
-            if (ek != null)
+            if (onChange != null)
             {
-                ek(sender, e);
+                onChange(sender, e);
             }
         }
 
         internal void RaiseOnBeforeDropOrPaste(object sender, SpinbuttonEvents_BeforeDropOrPasteEvent e)
         {
-            if (el != null)
+            if (onBeforeDropOrPaste != null)
             {
-                el(sender, e);
+                onBeforeDropOrPaste(sender, e);
             }
         }
 
         internal void RaiseOnBeforeDragOver(object sender, SpinbuttonEvents_BeforeDragOverEvent e)
         {
-            if (em != null)
+            if (onBeforeDragOver != null)
             {
-                em(sender, e);
+                onBeforeDragOver(sender, e);
             }
         }
     }
