@@ -32,8 +32,8 @@ namespace AxMSForms
 		public AxComboBox() : base("8bd21d30-ec42-11ce-9e0d-00aa006002f3")
 		{
 		}
-		[DispIdAttribute((int)-500)]
-		[BindableAttribute((BindableSupport)BindableSupport.Yes)]
+		[DispIdAttribute(-500)]
+		[BindableAttribute(BindableSupport.Yes)]
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
 		public virtual bool AutoSize
 		{
@@ -57,9 +57,9 @@ namespace AxMSForms
 				this.ocx.AutoSize = value;
 			}
 		}
-		[DispIdAttribute((int)217)]
+		[DispIdAttribute(217)]
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
-		[BindableAttribute((BindableSupport)BindableSupport.Yes)]
+		[BindableAttribute(BindableSupport.Yes)]
 		public virtual bool AutoTab
 		{
 			get
@@ -79,8 +79,8 @@ namespace AxMSForms
 				this.ocx.AutoTab = value;
 			}
 		}
-		[BindableAttribute((BindableSupport)BindableSupport.Yes)]
-		[DispIdAttribute((int)218)]
+		[BindableAttribute(BindableSupport.Yes)]
+		[DispIdAttribute(218)]
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
 		public virtual bool AutoWordSelect
 		{
@@ -101,9 +101,9 @@ namespace AxMSForms
 				this.ocx.AutoWordSelect = value;
 			}
 		}
-		[DispIdAttribute((int)-501)]
+		[DispIdAttribute(-501)]
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
-		[BindableAttribute((BindableSupport)BindableSupport.Yes)]
+		[BindableAttribute(BindableSupport.Yes)]
 		[ComAliasName("System.Int32")]
 		[Browsable(true)]
 		public override Color BackColor
@@ -138,9 +138,9 @@ namespace AxMSForms
 			}
 		}
 
-		[DispIdAttribute((int)-502)]
+		[DispIdAttribute(-502)]
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
-		[BindableAttribute((BindableSupport)BindableSupport.Yes)]
+		[BindableAttribute(BindableSupport.Yes)]
 		public virtual MSForms.fmBackStyle BackStyle
 		{
 			get
@@ -162,8 +162,8 @@ namespace AxMSForms
 		}
 		[ComAliasName("System.Int32")]
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
-		[BindableAttribute((BindableSupport)BindableSupport.Yes)]
-		[DispIdAttribute((int)-503)]
+		[BindableAttribute(BindableSupport.Yes)]
+		[DispIdAttribute(-503)]
 		public virtual Color BorderColor
 		{
 			get
@@ -186,8 +186,8 @@ namespace AxMSForms
 				this.ocx.BorderColor = unchecked((int)AxHost.GetOleColorFromColor(value));
 			}
 		}
-		[DispIdAttribute((int)-504)]
-		[BindableAttribute((BindableSupport)BindableSupport.Yes)]
+		[DispIdAttribute(-504)]
+		[BindableAttribute(BindableSupport.Yes)]
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
 		public virtual MSForms.fmBorderStyle BorderStyle
 		{
@@ -208,10 +208,10 @@ namespace AxMSForms
 				this.ocx.BorderStyle = value;
 			}
 		}
-		[DispIdAttribute((int)20)]
+		[DispIdAttribute(20)]
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
 		[Browsable(false)]
-		[BindableAttribute((BindableSupport)BindableSupport.Yes)]
+		[BindableAttribute(BindableSupport.Yes)]
 		public virtual bool BordersSuppress
 		{
 			get
@@ -231,7 +231,7 @@ namespace AxMSForms
 				this.ocx.BordersSuppress = value;
 			}
 		}
-		[DispIdAttribute((int)25)]
+		[DispIdAttribute(25)]
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
 		[Browsable(false)]
 		public virtual bool CanPaste
@@ -245,8 +245,8 @@ namespace AxMSForms
 				return this.ocx.CanPaste;
 			}
 		}
-		[BindableAttribute((BindableSupport)BindableSupport.Yes)]
-		[DispIdAttribute((int)601)]
+		[BindableAttribute(BindableSupport.Yes)]
+		[DispIdAttribute(601)]
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
 		public virtual int ColumnCount
 		{
@@ -267,9 +267,9 @@ namespace AxMSForms
 				this.ocx.ColumnCount = value;
 			}
 		}
-		[BindableAttribute((BindableSupport)BindableSupport.Yes)]
+		[BindableAttribute(BindableSupport.Yes)]
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
-		[DispIdAttribute((int)602)]
+		[DispIdAttribute(602)]
 		public virtual bool ColumnHeads
 		{
 			get
@@ -289,8 +289,8 @@ namespace AxMSForms
 				this.ocx.ColumnHeads = value;
 			}
 		}
-		[DispIdAttribute((int)603)]
-		[BindableAttribute((BindableSupport)BindableSupport.Yes)]
+		[DispIdAttribute(603)]
+		[BindableAttribute(BindableSupport.Yes)]
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
 		public virtual string ColumnWidths
 		{
@@ -311,7 +311,7 @@ namespace AxMSForms
 				this.ocx.ColumnWidths = value;
 			}
 		}
-		[DispIdAttribute((int)210)]
+		[DispIdAttribute(210)]
 		[Browsable(false)]
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
 		public virtual int CurTargetX
@@ -326,7 +326,7 @@ namespace AxMSForms
 			}
 		}
 		[Browsable(false)]
-		[DispIdAttribute((int)221)]
+		[DispIdAttribute(221)]
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
 		public virtual int CurTargetY
 		{
@@ -341,7 +341,7 @@ namespace AxMSForms
 		}
 		[Browsable(false)]
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
-		[DispIdAttribute((int)208)]
+		[DispIdAttribute(208)]
 		public virtual int CurX
 		{
 			get
@@ -361,9 +361,9 @@ namespace AxMSForms
 				this.ocx.CurX = value;
 			}
 		}
-		[DispIdAttribute((int)305)]
+		[DispIdAttribute(305)]
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
-		[BindableAttribute((BindableSupport)BindableSupport.Yes)]
+		[BindableAttribute(BindableSupport.Yes)]
 		public virtual MSForms.fmDropButtonStyle DropButtonStyle
 		{
 			get
@@ -383,8 +383,8 @@ namespace AxMSForms
 				this.ocx.DropButtonStyle = value;
 			}
 		}
-		[DispIdAttribute((int)-514)]
-		[BindableAttribute((BindableSupport)BindableSupport.Yes)]
+		[DispIdAttribute(-514)]
+		[BindableAttribute(BindableSupport.Yes)]
 		[Browsable(true)]
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
 		public override bool Enabled
@@ -410,7 +410,7 @@ namespace AxMSForms
 				}
 			}
 		}
-		[DispIdAttribute((int)0x7ffffdff)]
+		[DispIdAttribute(0x7ffffdff)]
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
 		[Browsable(false)]
 		[ComAliasName("MSForms.NewFont")]
@@ -428,10 +428,10 @@ namespace AxMSForms
 			}
 		}
 		[ComAliasName("MSForms.NewFont")]
-		[DispIdAttribute((int)-512)]
+		[DispIdAttribute(-512)]
 		[Browsable(true)]
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
-		[BindableAttribute((BindableSupport)BindableSupport.Yes)]
+		[BindableAttribute(BindableSupport.Yes)]
 		public override Font Font
 		{
 			get
@@ -456,9 +456,9 @@ namespace AxMSForms
 			}
 		}
 		[Browsable(false)]
-		[DispIdAttribute((int)3)]
+		[DispIdAttribute(3)]
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
-		[BindableAttribute((BindableSupport)BindableSupport.Yes)]
+		[BindableAttribute(BindableSupport.Yes)]
 		public virtual bool FontBold
 		{
 			get
@@ -479,8 +479,8 @@ namespace AxMSForms
 			}
 		}
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
-		[DispIdAttribute((int)4)]
-		[BindableAttribute((BindableSupport)BindableSupport.Yes)]
+		[DispIdAttribute(4)]
+		[BindableAttribute(BindableSupport.Yes)]
 		[Browsable(false)]
 		public virtual bool FontItalic
 		{
@@ -501,10 +501,10 @@ namespace AxMSForms
 				this.ocx.FontItalic = value;
 			}
 		}
-		[BindableAttribute((BindableSupport)BindableSupport.Yes)]
+		[BindableAttribute(BindableSupport.Yes)]
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
 		[Browsable(false)]
-		[DispIdAttribute((int)1)]
+		[DispIdAttribute(1)]
 		public virtual string FontName
 		{
 			get
@@ -524,10 +524,10 @@ namespace AxMSForms
 				this.ocx.FontName = value;
 			}
 		}
-		[DispIdAttribute((int)2)]
+		[DispIdAttribute(2)]
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
 		[Browsable(false)]
-		[BindableAttribute((BindableSupport)BindableSupport.Yes)]
+		[BindableAttribute(BindableSupport.Yes)]
 		public virtual decimal FontSize
 		{
 			get
@@ -550,8 +550,8 @@ namespace AxMSForms
 			}
 		}
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
-		[BindableAttribute((BindableSupport)BindableSupport.Yes)]
-		[DispIdAttribute((int)6)]
+		[BindableAttribute(BindableSupport.Yes)]
+		[DispIdAttribute(6)]
 		[Browsable(false)]
 		public virtual bool FontStrikethru
 		{
@@ -573,8 +573,8 @@ namespace AxMSForms
 			}
 		}
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
-		[BindableAttribute((BindableSupport)BindableSupport.Yes)]
-		[DispIdAttribute((int)5)]
+		[BindableAttribute(BindableSupport.Yes)]
+		[DispIdAttribute(5)]
 		[Browsable(false)]
 		public virtual bool FontUnderline
 		{
@@ -597,8 +597,8 @@ namespace AxMSForms
 		}
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
 		[Browsable(false)]
-		[DispIdAttribute((int)7)]
-		[BindableAttribute((BindableSupport)BindableSupport.Yes)]
+		[DispIdAttribute(7)]
+		[BindableAttribute(BindableSupport.Yes)]
 		public virtual short FontWeight
 		{
 			get
@@ -618,9 +618,9 @@ namespace AxMSForms
 				this.ocx.FontWeight = value;
 			}
 		}
-		[BindableAttribute((BindableSupport)BindableSupport.Yes)]
+		[BindableAttribute(BindableSupport.Yes)]
 		[Browsable(true)]
-		[DispIdAttribute((int)-513)]
+		[DispIdAttribute(-513)]
 		[ComAliasName("System.Int32")]
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
 		public override Color ForeColor
@@ -642,9 +642,9 @@ namespace AxMSForms
 				}
 			}
 		}
-		[BindableAttribute((BindableSupport)BindableSupport.Yes)]
+		[BindableAttribute(BindableSupport.Yes)]
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
-		[DispIdAttribute((int)207)]
+		[DispIdAttribute(207)]
 		public virtual bool HideSelection
 		{
 			get
@@ -665,7 +665,7 @@ namespace AxMSForms
 			}
 		}
 		[Browsable(false)]
-		[DispIdAttribute((int)214)]
+		[DispIdAttribute(214)]
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
 		public virtual int LineCount
 		{
@@ -678,10 +678,10 @@ namespace AxMSForms
 				return this.ocx.LineCount;
 			}
 		}
-		[BindableAttribute((BindableSupport)BindableSupport.Yes)]
+		[BindableAttribute(BindableSupport.Yes)]
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
 		[Browsable(false)]
-		[DispIdAttribute((int)-531)]
+		[DispIdAttribute(-531)]
 		public virtual int ListCount
 		{
 			get
@@ -694,8 +694,8 @@ namespace AxMSForms
 			}
 		}
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
-		[DispIdAttribute((int)403)]
-		[BindableAttribute((BindableSupport)BindableSupport.Yes)]
+		[DispIdAttribute(403)]
+		[BindableAttribute(BindableSupport.Yes)]
 		[Browsable(false)]
 		public virtual object ListCursor
 		{
@@ -716,8 +716,8 @@ namespace AxMSForms
 				this.ocx.ListCursor = value;
 			}
 		}
-		[DispIdAttribute((int)605)]
-		[BindableAttribute((BindableSupport)BindableSupport.Yes)]
+		[DispIdAttribute(605)]
+		[BindableAttribute(BindableSupport.Yes)]
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
 		public virtual int ListRows
 		{
@@ -738,9 +738,9 @@ namespace AxMSForms
 				this.ocx.ListRows = value;
 			}
 		}
-		[BindableAttribute((BindableSupport)BindableSupport.Yes)]
+		[BindableAttribute(BindableSupport.Yes)]
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
-		[DispIdAttribute((int)307)]
+		[DispIdAttribute(307)]
 		public virtual MSForms.fmListStyle ListStyle
 		{
 			get
@@ -760,9 +760,9 @@ namespace AxMSForms
 				this.ocx.ListStyle = value;
 			}
 		}
-		[BindableAttribute((BindableSupport)BindableSupport.Yes)]
+		[BindableAttribute(BindableSupport.Yes)]
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
-		[DispIdAttribute((int)10)]
+		[DispIdAttribute(10)]
 		public virtual bool Locked
 		{
 			get
@@ -782,8 +782,8 @@ namespace AxMSForms
 				this.ocx.Locked = value;
 			}
 		}
-		[DispIdAttribute((int)504)]
-		[BindableAttribute((BindableSupport)BindableSupport.Yes)]
+		[DispIdAttribute(504)]
+		[BindableAttribute(BindableSupport.Yes)]
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
 		public virtual MSForms.fmMatchEntry MatchEntry
 		{
@@ -805,8 +805,8 @@ namespace AxMSForms
 			}
 		}
 		[Browsable(false)]
-		[BindableAttribute((BindableSupport)BindableSupport.Yes)]
-		[DispIdAttribute((int)505)]
+		[BindableAttribute(BindableSupport.Yes)]
+		[DispIdAttribute(505)]
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
 		public virtual bool MatchFound
 		{
@@ -820,8 +820,8 @@ namespace AxMSForms
 			}
 		}
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
-		[DispIdAttribute((int)503)]
-		[BindableAttribute((BindableSupport)BindableSupport.Yes)]
+		[DispIdAttribute(503)]
+		[BindableAttribute(BindableSupport.Yes)]
 		public virtual bool MatchRequired
 		{
 			get
@@ -841,8 +841,8 @@ namespace AxMSForms
 				this.ocx.MatchRequired = value;
 			}
 		}
-		[DispIdAttribute((int)-533)]
-		[BindableAttribute((BindableSupport)BindableSupport.Yes)]
+		[DispIdAttribute(-533)]
+		[BindableAttribute(BindableSupport.Yes)]
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
 		public virtual int MaxLength
 		{
@@ -864,8 +864,8 @@ namespace AxMSForms
 			}
 		}
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
-		[BindableAttribute((BindableSupport)BindableSupport.Yes)]
-		[DispIdAttribute((int)-522)]
+		[BindableAttribute(BindableSupport.Yes)]
+		[DispIdAttribute(-522)]
 		[ComAliasName("stdole.StdPicture")]
 		public virtual Image MouseIcon
 		{
@@ -877,7 +877,7 @@ namespace AxMSForms
 				}
 				// Converts the control's picture into a managed Image, and the setter below
 				// converts the other way, so callers never handle stdole pictures directly.
-				return (Image) AxHost.GetPictureFromIPicture(this.ocx.MouseIcon);
+				return AxHost.GetPictureFromIPicture(this.ocx.MouseIcon);
 			}
 			set
 			{
@@ -891,8 +891,8 @@ namespace AxMSForms
 			}
 		}
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
-		[BindableAttribute((BindableSupport)BindableSupport.Yes)]
-		[DispIdAttribute((int)-521)]
+		[BindableAttribute(BindableSupport.Yes)]
+		[DispIdAttribute(-521)]
 		public virtual MSForms.fmMousePointer MousePointer
 		{
 			get
@@ -913,8 +913,8 @@ namespace AxMSForms
 			}
 		}
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
-		[DispIdAttribute((int)220)]
-		[BindableAttribute((BindableSupport)BindableSupport.Yes)]
+		[DispIdAttribute(220)]
+		[BindableAttribute(BindableSupport.Yes)]
 		public virtual bool SelectionMargin
 		{
 			get
@@ -936,7 +936,7 @@ namespace AxMSForms
 		}
 		[Browsable(false)]
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
-		[DispIdAttribute((int)-548)]
+		[DispIdAttribute(-548)]
 		public virtual int SelLength
 		{
 			get
@@ -957,7 +957,7 @@ namespace AxMSForms
 			}
 		}
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
-		[DispIdAttribute((int)-547)]
+		[DispIdAttribute(-547)]
 		[Browsable(false)]
 		public virtual int SelStart
 		{
@@ -980,7 +980,7 @@ namespace AxMSForms
 		}
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
 		[Browsable(false)]
-		[DispIdAttribute((int)-546)]
+		[DispIdAttribute(-546)]
 		public virtual string SelText
 		{
 			get
@@ -1001,8 +1001,8 @@ namespace AxMSForms
 			}
 		}
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
-		[BindableAttribute((BindableSupport)BindableSupport.Yes)]
-		[DispIdAttribute((int)304)]
+		[BindableAttribute(BindableSupport.Yes)]
+		[DispIdAttribute(304)]
 		public virtual MSForms.fmShowDropButtonWhen ShowDropButtonWhen
 		{
 			get
@@ -1022,9 +1022,9 @@ namespace AxMSForms
 				this.ocx.ShowDropButtonWhen = value;
 			}
 		}
-		[BindableAttribute((BindableSupport)BindableSupport.Yes)]
+		[BindableAttribute(BindableSupport.Yes)]
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
-		[DispIdAttribute((int)12)]
+		[DispIdAttribute(12)]
 		public virtual MSForms.fmSpecialEffect SpecialEffect
 		{
 			get
@@ -1044,8 +1044,8 @@ namespace AxMSForms
 				this.ocx.SpecialEffect = value;
 			}
 		}
-		[DispIdAttribute((int)308)]
-		[BindableAttribute((BindableSupport)BindableSupport.Yes)]
+		[DispIdAttribute(308)]
+		[BindableAttribute(BindableSupport.Yes)]
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
 		public virtual MSForms.fmStyle Style
 		{
@@ -1066,10 +1066,10 @@ namespace AxMSForms
 				this.ocx.Style = value;
 			}
 		}
-		[DispIdAttribute((int)-517)]
+		[DispIdAttribute(-517)]
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
 		[Browsable(true)]
-		[BindableAttribute((BindableSupport)BindableSupport.Yes)]
+		[BindableAttribute(BindableSupport.Yes)]
 		public override string Text
 		{
 			get
@@ -1093,8 +1093,8 @@ namespace AxMSForms
 				}
 			}
 		}
-		[BindableAttribute((BindableSupport)BindableSupport.Yes)]
-		[DispIdAttribute((int)0x2714)]
+		[BindableAttribute(BindableSupport.Yes)]
+		[DispIdAttribute(0x2714)]
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
 		public virtual MSForms.fmTextAlign TextAlign
 		{
@@ -1115,8 +1115,8 @@ namespace AxMSForms
 				this.ocx.TextAlign = value;
 			}
 		}
-		[DispIdAttribute((int)216)]
-		[BindableAttribute((BindableSupport)BindableSupport.Yes)]
+		[DispIdAttribute(216)]
+		[BindableAttribute(BindableSupport.Yes)]
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
 		[Browsable(false)]
 		public virtual int TextLength
@@ -1132,7 +1132,7 @@ namespace AxMSForms
 		}
 		[Browsable(false)]
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
-		[DispIdAttribute((int)-524)]
+		[DispIdAttribute(-524)]
 		public virtual bool Valid
 		{
 			get
@@ -1145,8 +1145,8 @@ namespace AxMSForms
 			}
 		}
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
-		[BindableAttribute((BindableSupport)BindableSupport.Yes)]
-		[DispIdAttribute((int)-542)]
+		[BindableAttribute(BindableSupport.Yes)]
+		[DispIdAttribute(-542)]
 		public virtual MSForms.fmIMEMode IMEMode
 		{
 			get
@@ -1167,8 +1167,8 @@ namespace AxMSForms
 			}
 		}
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
-		[DispIdAttribute((int)224)]
-		[BindableAttribute((BindableSupport)BindableSupport.Yes)]
+		[DispIdAttribute(224)]
+		[BindableAttribute(BindableSupport.Yes)]
 		public virtual MSForms.fmEnterFieldBehavior EnterFieldBehavior
 		{
 			get
@@ -1188,9 +1188,9 @@ namespace AxMSForms
 				this.ocx.EnterFieldBehavior = value;
 			}
 		}
-		[BindableAttribute((BindableSupport)BindableSupport.Yes)]
+		[BindableAttribute(BindableSupport.Yes)]
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
-		[DispIdAttribute((int)225)]
+		[DispIdAttribute(225)]
 		public virtual MSForms.fmDragBehavior DragBehavior
 		{
 			get
@@ -1210,9 +1210,9 @@ namespace AxMSForms
 				this.ocx.DragBehavior = value;
 			}
 		}
-		[DispIdAttribute((int)-540)]
+		[DispIdAttribute(-540)]
 		[Browsable(false)]
-		[BindableAttribute((BindableSupport)BindableSupport.Yes)]
+		[BindableAttribute(BindableSupport.Yes)]
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
 		public virtual MSForms.fmDisplayStyle DisplayStyle
 		{

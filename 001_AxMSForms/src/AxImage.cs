@@ -206,7 +206,7 @@ namespace AxMSForms {
                 if ((ocx == null)) {
                     throw new AxHost.InvalidActiveXStateException("Picture", AxHost.ActiveXInvokeKind.PropertyGet);
                 }
-                return ((System.Drawing.Image)(GetPictureFromIPicture(ocx.Picture)));
+                return GetPictureFromIPicture(ocx.Picture);
             }
             set {
                 if ((ocx == null)) {
@@ -229,7 +229,7 @@ namespace AxMSForms {
                 if ((ocx == null)) {
                     throw new AxHost.InvalidActiveXStateException("MouseIcon", AxHost.ActiveXInvokeKind.PropertyGet);
                 }
-                return ((System.Drawing.Image)(GetPictureFromIPicture(ocx.MouseIcon)));
+                return GetPictureFromIPicture(ocx.MouseIcon);
             }
             set {
                 if ((ocx == null)) {

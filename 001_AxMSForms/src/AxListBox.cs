@@ -705,7 +705,7 @@ namespace AxMSForms
 				{
 					throw new AxHost.InvalidActiveXStateException("MouseIcon",AxHost.ActiveXInvokeKind.PropertyGet);
 				}
-				return (Image)GetPictureFromIPicture(ocx.MouseIcon);
+				return GetPictureFromIPicture(ocx.MouseIcon);
 			}
 			set
 			{

@@ -103,7 +103,7 @@ namespace AxMSForms {
                 // Each read converts the control's font interface into a Font object. Callers that
                 // need a stable value should keep their own copy.
                 if (ocx != null && PropsValid())
-                    return ((System.Drawing.Font)(GetFontFromIFont(ocx.Font)));
+                    return GetFontFromIFont(ocx.Font);
                 
                 return base.Font;
             }

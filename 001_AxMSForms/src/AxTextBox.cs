@@ -433,7 +433,7 @@ namespace AxMSForms
 				// Falls back to the base font when the control is missing or its properties are
 				// not valid.
 				if (((this.ocx != null) && base.PropsValid())) {
-					return ((System.Drawing.Font)(AxHost.GetFontFromIFont(this.ocx.Font)));
+					return AxHost.GetFontFromIFont(this.ocx.Font);
 				}
 				return base.Font;
 			}
@@ -712,7 +712,7 @@ namespace AxMSForms
 				}
 				// The control's picture object is converted to a managed Image here; the setter
 				// does the reverse conversion.
-				return ((System.Drawing.Image)(AxHost.GetPictureFromIPicture(this.ocx.MouseIcon)));
+				return AxHost.GetPictureFromIPicture(this.ocx.MouseIcon);
 			}
 			set {
 				if ((this.ocx == null)) {

@@ -84,9 +84,9 @@ namespace AxMSForms {
                 if(ocx == null) {
                     throw new AxHost.InvalidActiveXStateException("Alignment", ActiveXInvokeKind.PropertyGet);
                 }
-                // The value from the COM property is cast to the enum. A value outside the defined
-                // names is still returned as a plain number and is not rejected.
-                return (MSForms.fmAlignment)ocx.Alignment;
+                // A value from the control outside the enum's defined names is returned as a plain
+                // number and is not rejected.
+                return ocx.Alignment;
             }
             set {
                 if(ocx == null) {
@@ -139,7 +139,7 @@ namespace AxMSForms {
                 if(ocx == null) {
                     throw new AxHost.InvalidActiveXStateException("BackStyle", ActiveXInvokeKind.PropertyGet);
                 }
-                return (MSForms.fmBackStyle)ocx.BackStyle;
+                return ocx.BackStyle;
             }
             set {
                 if(ocx == null) {
@@ -405,7 +405,7 @@ namespace AxMSForms {
                 if(ocx == null) {
                     throw new AxHost.InvalidActiveXStateException("MousePointer", ActiveXInvokeKind.PropertyGet);
                 }
-                return (MSForms.fmMousePointer)ocx.MousePointer;
+                return ocx.MousePointer;
             }
             set {
                 if(ocx == null) {
@@ -421,7 +421,7 @@ namespace AxMSForms {
                 if(ocx == null) {
                     throw new AxHost.InvalidActiveXStateException("MultiSelect", ActiveXInvokeKind.PropertyGet);
                 }
-                return (MSForms.fmMultiSelect)ocx.MultiSelect;
+                return ocx.MultiSelect;
             }
             set {
                 if(ocx == null) {
@@ -454,7 +454,7 @@ namespace AxMSForms {
                 if(ocx == null) {
                     throw new AxHost.InvalidActiveXStateException("PicturePosition", ActiveXInvokeKind.PropertyGet);
                 }
-                return (MSForms.fmPicturePosition)ocx.PicturePosition;
+                return ocx.PicturePosition;
             }
             set {
                 if(ocx == null) {
@@ -470,7 +470,7 @@ namespace AxMSForms {
                 if(ocx == null) {
                     throw new AxHost.InvalidActiveXStateException("SpecialEffect", ActiveXInvokeKind.PropertyGet);
                 }
-                return (MSForms.fmButtonEffect)ocx.SpecialEffect;
+                return ocx.SpecialEffect;
             }
             set {
                 if(ocx == null) {
@@ -528,7 +528,7 @@ namespace AxMSForms {
                 if(ocx == null) {
                     throw new AxHost.InvalidActiveXStateException("DisplayStyle", ActiveXInvokeKind.PropertyGet);
                 }
-                return (MSForms.fmDisplayStyle)ocx.DisplayStyle;
+                return ocx.DisplayStyle;
             }
         }
 
@@ -554,7 +554,7 @@ namespace AxMSForms {
                 if(ocx == null) {
                     throw new AxHost.InvalidActiveXStateException("TextAlign", ActiveXInvokeKind.PropertyGet);
                 }
-                return (MSForms.fmTextAlign)ocx.TextAlign;
+                return ocx.TextAlign;
             }
             set {
                 if(ocx == null) {
