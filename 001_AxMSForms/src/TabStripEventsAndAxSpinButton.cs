@@ -375,7 +375,7 @@ namespace AxMSForms
             // state; otherwise the colour stored in the base class is returned.
             get
             {
-                if (((ocx) != null) && PropsValid())
+                if (ocx != null && PropsValid())
                 {
                     // OLE colours travel as a signed int; the cast to uint keeps the same 32 bits,
                     // so a system colour with the high bit set (0x80000000 and up) is not read as
@@ -390,7 +390,7 @@ namespace AxMSForms
                 // The base value is set first so it is kept even before the control exists, and is
                 // what the getter returns until then.
                 base.BackColor = value;
-                if (((ocx) != null))
+                if (ocx != null)
                 {
                     // The cast back to int keeps the same bits; values at or above 0x80000000
                     // become negative ints, which is what the control expects.
@@ -409,7 +409,7 @@ namespace AxMSForms
             get
             {
                 // Same fallback rule as BackColor: base value until the control is live.
-                if (((ocx) != null) && PropsValid())
+                if (ocx != null && PropsValid())
                 {
                     return GetColorFromOleColor(((uint) (ocx.ForeColor)));
                 }
@@ -420,7 +420,7 @@ namespace AxMSForms
             {
                 // Stored on the base first so it survives while ocx is still null.
                 base.ForeColor = value;
-                if (((ocx) != null))
+                if (ocx != null)
                 {
                     ocx.ForeColor = ((int) (GetOleColorFromColor(value)));
                 }
@@ -436,7 +436,7 @@ namespace AxMSForms
             get
             {
                 // Returns the control's own enabled flag once it is live, else the base flag.
-                if (((ocx) != null) && PropsValid())
+                if (ocx != null && PropsValid())
                 {
                     return ocx.Enabled;
                 }
@@ -447,7 +447,7 @@ namespace AxMSForms
             {
                 // The base flag is always updated, and the control's flag too once it exists.
                 base.Enabled = value;
-                if (((ocx) != null))
+                if (ocx != null)
                 {
                     ocx.Enabled = value;
                 }
