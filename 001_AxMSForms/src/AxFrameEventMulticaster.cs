@@ -20,7 +20,7 @@ namespace AxMSForms
 			this.parent = parent;
 		}
 		/// <summary>
-		/// percent is passed by ref, so it is boxed into the event object and copied back after
+		/// percent is passed by ref, so it is copied into the event object and copied back after
 		/// handlers run.
 		/// </summary>
 		public virtual void Zoom(ref short percent)
