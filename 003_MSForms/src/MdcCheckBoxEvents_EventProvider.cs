@@ -31,10 +31,10 @@ namespace MSForms {
            IConnectionPoint tmp_ConnectionPoint = null;
            // The identifier of the event interface requested from the container, as 16 bytes in
            // Guid(byte[]) order.
-           Guid tmp_EventClsId = new Guid(new Byte[] {
+           Guid tmp_EventIid = new Guid(new Byte[] {
                66,29,210,139,66,236,206,17,158,13,0,170,0,96,2,243
            });
-           m_ConnectionPointContainer.FindConnectionPoint(ref tmp_EventClsId, out tmp_ConnectionPoint);
+           m_ConnectionPointContainer.FindConnectionPoint(ref tmp_EventIid, out tmp_ConnectionPoint);
            m_ConnectionPoint = (IConnectionPoint)tmp_ConnectionPoint;
            // Created together with the connection point, so after any add both are non-null.
            m_aEventSinkHelpers = new ArrayList();
