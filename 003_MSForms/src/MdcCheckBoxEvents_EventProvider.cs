@@ -35,7 +35,7 @@ namespace MSForms {
                66,29,210,139,66,236,206,17,158,13,0,170,0,96,2,243
            });
            m_ConnectionPointContainer.FindConnectionPoint(ref tmp_EventIid, out tmp_ConnectionPoint);
-           m_ConnectionPoint = (IConnectionPoint)tmp_ConnectionPoint;
+           m_ConnectionPoint = tmp_ConnectionPoint;
            // Created together with the connection point, so after any add both are non-null.
            m_aEventSinkHelpers = new ArrayList();
         }

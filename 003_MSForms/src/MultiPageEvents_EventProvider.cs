@@ -34,15 +34,14 @@ namespace MSForms {
         private void Init()
         {
             UCOMIConnectionPoint TempConnectionPoint = null;
-            System.Guid TempGUID = default(System.Guid);
 
             // Interface ID of the event interface that the connection point is looked up by, given
             // as its 16 raw bytes.
-            TempGUID = new System.Guid(new byte[] { 0xc8, 0xe, 0x2, 0x7b, 0x6c, 0xaf, 0xce, 0x11, 0x9f, 0x46, 0x0, 0xaa, 0x0, 0x57, 0x4a, 0x4f });
+            System.Guid TempGUID = new System.Guid(new byte[] { 0xc8, 0xe, 0x2, 0x7b, 0x6c, 0xaf, 0xce, 0x11, 0x9f, 0x46, 0x0, 0xaa, 0x0, 0x57, 0x4a, 0x4f });
             // A failing HRESULT comes back as an exception before either field below is assigned.
             // The provider then stays unconnected and the next add tries again.
             this.m_ConnectionPointContainer.FindConnectionPoint(ref TempGUID, out TempConnectionPoint);
-            this.m_ConnectionPoint = (UCOMIConnectionPoint)TempConnectionPoint;
+            this.m_ConnectionPoint = TempConnectionPoint;
             // A fresh list on each connect; the previous list was dropped when its last handler
             // went.
             this.m_aEventSinkHelpers = new System.Collections.ArrayList();
