@@ -24,8 +24,8 @@ namespace MSComctlLib {
 		/// </summary>
 		private void Init() {
 			UCOMIConnectionPoint pCP = null;
-			Guid g = new Guid(new byte[] { 0x21,0x3A,0x05,0x35,0x89,0x85,0xD1,0x11,0xB1,0x6A,0x00,0xC0,0xF0,0x28,0x36,0x28 } );
-			this.m_ConnectionPointContainer.FindConnectionPoint(ref g, out pCP);
+			Guid iid = new Guid(new byte[] { 0x21,0x3A,0x05,0x35,0x89,0x85,0xD1,0x11,0xB1,0x6A,0x00,0xC0,0xF0,0x28,0x36,0x28 } );
+			this.m_ConnectionPointContainer.FindConnectionPoint(ref iid, out pCP);
 			this.m_ConnectionPoint = (UCOMIConnectionPoint) pCP;
 			this.m_aEventSinkHelpers = new System.Collections.ArrayList();
 		}
@@ -41,14 +41,14 @@ namespace MSComctlLib {
 					this.Init();
 				}
                 MSComctlLib.IProgressBarEvents_SinkHelper helper = new MSComctlLib.IProgressBarEvents_SinkHelper();
-				int pUnkSink = 0;
+				int cookie = 0;
 				// Advise runs before the delegate is set, so an event raised in between reaches a
 				// helper with a null delegate and is dropped. If Advise throws, nothing is added
 				// to the list.
-				this.m_ConnectionPoint.Advise(helper, out pUnkSink);
+				this.m_ConnectionPoint.Advise(helper, out cookie);
 				// The cookie must be kept, because it is the only handle Unadvise accepts for this
 				// connection.
-				helper.m_dwCookie = pUnkSink;
+				helper.m_dwCookie = cookie;
 				helper.m_OLEDragDropDelegate = handler;
 				this.m_aEventSinkHelpers.Add(helper);
 			}
@@ -90,9 +90,9 @@ namespace MSComctlLib {
 					this.Init();
 				}
                 MSComctlLib.IProgressBarEvents_SinkHelper helper = new MSComctlLib.IProgressBarEvents_SinkHelper();
-				int pUnkSink = 0;
-				this.m_ConnectionPoint.Advise(helper, out pUnkSink);
-				helper.m_dwCookie = pUnkSink;
+				int cookie = 0;
+				this.m_ConnectionPoint.Advise(helper, out cookie);
+				helper.m_dwCookie = cookie;
 				helper.m_OLEDragOverDelegate = handler;
 				this.m_aEventSinkHelpers.Add(helper);
 			}
@@ -127,9 +127,9 @@ namespace MSComctlLib {
 					this.Init();
 				}
                 MSComctlLib.IProgressBarEvents_SinkHelper helper = new MSComctlLib.IProgressBarEvents_SinkHelper();
-				int pUnkSink = 0;
-				this.m_ConnectionPoint.Advise(helper, out pUnkSink);
-				helper.m_dwCookie = pUnkSink;
+				int cookie = 0;
+				this.m_ConnectionPoint.Advise(helper, out cookie);
+				helper.m_dwCookie = cookie;
 				helper.m_OLECompleteDragDelegate = handler;
 				this.m_aEventSinkHelpers.Add(helper);
 			}
@@ -163,9 +163,9 @@ namespace MSComctlLib {
 					this.Init();
 				}
                 MSComctlLib.IProgressBarEvents_SinkHelper helper = new MSComctlLib.IProgressBarEvents_SinkHelper();
-				int pUnkSink = 0;
-				this.m_ConnectionPoint.Advise(helper, out pUnkSink);
-				helper.m_dwCookie = pUnkSink;
+				int cookie = 0;
+				this.m_ConnectionPoint.Advise(helper, out cookie);
+				helper.m_dwCookie = cookie;
 				helper.m_OLESetDataDelegate = handler;
 				this.m_aEventSinkHelpers.Add(helper);
 			}
@@ -200,9 +200,9 @@ namespace MSComctlLib {
 					this.Init();
 				}
                 MSComctlLib.IProgressBarEvents_SinkHelper helper = new MSComctlLib.IProgressBarEvents_SinkHelper();
-				int pUnkSink = 0;
-				this.m_ConnectionPoint.Advise(helper, out pUnkSink);
-				helper.m_dwCookie = pUnkSink;
+				int cookie = 0;
+				this.m_ConnectionPoint.Advise(helper, out cookie);
+				helper.m_dwCookie = cookie;
 				helper.m_OLEGiveFeedbackDelegate = handler;
 				this.m_aEventSinkHelpers.Add(helper);
 			}
@@ -236,9 +236,9 @@ namespace MSComctlLib {
 					this.Init();
 				}
                 MSComctlLib.IProgressBarEvents_SinkHelper helper = new MSComctlLib.IProgressBarEvents_SinkHelper();
-				int pUnkSink = 0;
-				this.m_ConnectionPoint.Advise(helper, out pUnkSink);
-				helper.m_dwCookie = pUnkSink;
+				int cookie = 0;
+				this.m_ConnectionPoint.Advise(helper, out cookie);
+				helper.m_dwCookie = cookie;
 				helper.m_OLEStartDragDelegate = handler;
 				this.m_aEventSinkHelpers.Add(helper);
 			}
@@ -272,9 +272,9 @@ namespace MSComctlLib {
 					this.Init();
 				}
                 MSComctlLib.IProgressBarEvents_SinkHelper helper = new MSComctlLib.IProgressBarEvents_SinkHelper();
-				int pUnkSink = 0;
-				this.m_ConnectionPoint.Advise(helper, out pUnkSink);
-				helper.m_dwCookie = pUnkSink;
+				int cookie = 0;
+				this.m_ConnectionPoint.Advise(helper, out cookie);
+				helper.m_dwCookie = cookie;
 				helper.m_ClickDelegate = handler;
 				this.m_aEventSinkHelpers.Add(helper);
 			}
@@ -308,9 +308,9 @@ namespace MSComctlLib {
 					this.Init();
 				}
                 MSComctlLib.IProgressBarEvents_SinkHelper helper = new MSComctlLib.IProgressBarEvents_SinkHelper();
-				int pUnkSink = 0;
-				this.m_ConnectionPoint.Advise(helper, out pUnkSink);
-				helper.m_dwCookie = pUnkSink;
+				int cookie = 0;
+				this.m_ConnectionPoint.Advise(helper, out cookie);
+				helper.m_dwCookie = cookie;
 				helper.m_MouseUpDelegate = handler;
 				this.m_aEventSinkHelpers.Add(helper);
 			}
@@ -344,9 +344,9 @@ namespace MSComctlLib {
 					this.Init();
 				}
                 MSComctlLib.IProgressBarEvents_SinkHelper helper = new MSComctlLib.IProgressBarEvents_SinkHelper();
-				int pUnkSink = 0;
-				this.m_ConnectionPoint.Advise(helper, out pUnkSink);
-				helper.m_dwCookie = pUnkSink;
+				int cookie = 0;
+				this.m_ConnectionPoint.Advise(helper, out cookie);
+				helper.m_dwCookie = cookie;
 				helper.m_MouseMoveDelegate = handler;
 				this.m_aEventSinkHelpers.Add(helper);
 			}
@@ -380,9 +380,9 @@ namespace MSComctlLib {
 					this.Init();
 				}
                 MSComctlLib.IProgressBarEvents_SinkHelper helper = new MSComctlLib.IProgressBarEvents_SinkHelper();
-				int pUnkSink = 0;
-				this.m_ConnectionPoint.Advise(helper, out pUnkSink);
-				helper.m_dwCookie = pUnkSink;
+				int cookie = 0;
+				this.m_ConnectionPoint.Advise(helper, out cookie);
+				helper.m_dwCookie = cookie;
 				helper.m_MouseDownDelegate = handler;
 				this.m_aEventSinkHelpers.Add(helper);
 			}

@@ -27,51 +27,51 @@ namespace MSComctlLib {
 		/// Arguments are passed by ref, so values the handler writes go back to the control. With
 		/// no handler set, the event is ignored.
 		/// </summary>
-		public void OLEDragDrop(ref DataObject a, ref int b, ref  short c , ref  short d , ref  float e , ref  float f) {
+		public void OLEDragDrop(ref DataObject Data, ref int Effect, ref  short Button , ref  short Shift , ref  float x , ref  float y) {
             if ((m_OLEDragDropDelegate != null)) {
-                m_OLEDragDropDelegate.Invoke(ref a, ref b, ref c, ref d, ref e, ref f);
+                m_OLEDragDropDelegate.Invoke(ref Data, ref Effect, ref Button, ref Shift, ref x, ref y);
                 return;
             }
         }
 
 		public void OLEDragOver(
-			ref DataObject a,
-			ref int b,
-			ref  short c ,
-			ref  short d ,
-			ref  float e ,
-			ref  float f ,
-			ref  short g ) {
+			ref DataObject Data,
+			ref int Effect,
+			ref  short Button ,
+			ref  short Shift ,
+			ref  float x ,
+			ref  float y ,
+			ref  short State ) {
             if ((m_OLEDragOverDelegate != null)) {
-                m_OLEDragOverDelegate.Invoke(ref a, ref b, ref c, ref d, ref e, ref f, ref g);
+                m_OLEDragOverDelegate.Invoke(ref Data, ref Effect, ref Button, ref Shift, ref x, ref y, ref State);
                 return;
             }
         }
 
-		public void OLECompleteDrag(ref int a ) {
+		public void OLECompleteDrag(ref int Effect ) {
             if ((m_OLECompleteDragDelegate != null)) {
-                m_OLECompleteDragDelegate.Invoke(ref a);
+                m_OLECompleteDragDelegate.Invoke(ref Effect);
                 return;
             }
         }
 
-		public void OLESetData(ref DataObject a , ref  short b ) {
+		public void OLESetData(ref DataObject Data , ref  short DataFormat ) {
             if ((m_OLESetDataDelegate != null)) {
-                m_OLESetDataDelegate.Invoke(ref a, ref b);
+                m_OLESetDataDelegate.Invoke(ref Data, ref DataFormat);
                 return;
             }
         }
 
-		public void OLEGiveFeedback(ref int a , ref bool b ) {
+		public void OLEGiveFeedback(ref int Effect , ref bool DefaultCursors ) {
             if ((m_OLEGiveFeedbackDelegate != null)) {
-                m_OLEGiveFeedbackDelegate.Invoke(ref a, ref b);
+                m_OLEGiveFeedbackDelegate.Invoke(ref Effect, ref DefaultCursors);
                 return;
             }
         }
 
-		public void OLEStartDrag(ref DataObject a , ref int b ) {
+		public void OLEStartDrag(ref DataObject Data , ref int AllowedEffects ) {
             if ((m_OLEStartDragDelegate != null)) {
-                m_OLEStartDragDelegate.Invoke(ref a, ref b);
+                m_OLEStartDragDelegate.Invoke(ref Data, ref AllowedEffects);
                 return;
             }
         }
@@ -88,34 +88,34 @@ namespace MSComctlLib {
         }
 
 		public void MouseUp(
-			 short a ,
-			 short b ,
-			int c ,
-			int d ) {
+			 short Button ,
+			 short Shift ,
+			int x ,
+			int y ) {
             if ((m_MouseUpDelegate != null)) {
-                m_MouseUpDelegate.Invoke(a, b, c, d);
+                m_MouseUpDelegate.Invoke(Button, Shift, x, y);
                 return;
             }
         }
 
 		public void MouseMove(
-			 short a ,
-			 short b ,
-			int c ,
-			int d ) {
+			 short Button ,
+			 short Shift ,
+			int x ,
+			int y ) {
             if ((m_MouseMoveDelegate != null)) {
-                m_MouseMoveDelegate.Invoke(a, b, c, d);
+                m_MouseMoveDelegate.Invoke(Button, Shift, x, y);
                 return;
             }
         }
 
 		public void MouseDown(
-			 short a ,
-			 short b ,
-			int c ,
-			int d ) {
+			 short Button ,
+			 short Shift ,
+			int x ,
+			int y ) {
             if ((m_MouseDownDelegate != null)) {
-                m_MouseDownDelegate.Invoke(a, b, c, d);
+                m_MouseDownDelegate.Invoke(Button, Shift, x, y);
                 return;
             }
         }

@@ -36,49 +36,49 @@ namespace MSComctlLib {
         /// A handler can write to the ref arguments, and whatever it leaves in them goes back to
         /// the control when this method returns.
         /// </summary>
-        public void OLEDragDrop(ref DataObject a, 
-            ref int b, 
-            ref short c, 
-            ref short d, 
-            ref float e, 
-            ref float f) {
+        public void OLEDragDrop(ref DataObject Data, 
+            ref int Effect, 
+            ref short Button, 
+            ref short Shift, 
+            ref float x, 
+            ref float y) {
             if ((this.m_OLEDragDropDelegate != null)) {
-                this.m_OLEDragDropDelegate(ref a, ref b, ref c, ref d, ref e, ref f);
+                this.m_OLEDragDropDelegate(ref Data, ref Effect, ref Button, ref Shift, ref x, ref y);
             }
         }
 
-        public void OLEDragOver(ref DataObject a, 
-            ref int b, 
-            ref short c, 
-            ref short d, 
-            ref float e, 
-            ref float f, ref short g) {
+        public void OLEDragOver(ref DataObject Data, 
+            ref int Effect, 
+            ref short Button, 
+            ref short Shift, 
+            ref float x, 
+            ref float y, ref short State) {
             if ((this.m_OLEDragOverDelegate != null)) {
-                this.m_OLEDragOverDelegate(ref a, ref b, ref c, ref d, ref e, ref f, ref g);
+                this.m_OLEDragOverDelegate(ref Data, ref Effect, ref Button, ref Shift, ref x, ref y, ref State);
             }
         }
 
-        public void OLECompleteDrag(ref int a) {
+        public void OLECompleteDrag(ref int Effect) {
             if ((this.m_OLECompleteDragDelegate != null)) {
-                this.m_OLECompleteDragDelegate(ref a);
+                this.m_OLECompleteDragDelegate(ref Effect);
             }
         }
 
-        public void OLESetData(ref DataObject a, ref short b) {
+        public void OLESetData(ref DataObject Data, ref short DataFormat) {
             if ((this.m_OLESetDataDelegate != null)) {
-                this.m_OLESetDataDelegate(ref a, ref b);
+                this.m_OLESetDataDelegate(ref Data, ref DataFormat);
             }
         }
 
-        public void OLEGiveFeedback(ref int a, ref bool b) {
+        public void OLEGiveFeedback(ref int Effect, ref bool DefaultCursors) {
             if ((this.m_OLEGiveFeedbackDelegate != null)) {
-                this.m_OLEGiveFeedbackDelegate(ref a, ref b);
+                this.m_OLEGiveFeedbackDelegate(ref Effect, ref DefaultCursors);
             }
         }
 
-        public void OLEStartDrag(ref DataObject a, ref int b) {
+        public void OLEStartDrag(ref DataObject Data, ref int AllowedEffects) {
             if ((this.m_OLEStartDragDelegate != null)) {
-                this.m_OLEStartDragDelegate(ref a, ref b);
+                this.m_OLEStartDragDelegate(ref Data, ref AllowedEffects);
             }
         }
 
@@ -98,21 +98,21 @@ namespace MSComctlLib {
         /// The mouse arguments are passed by value, so a handler cannot send changes back to the
         /// control.
         /// </summary>
-        public void MouseUp(short a, short b, int c, int d) {
+        public void MouseUp(short Button, short Shift, int x, int y) {
             if ((this.m_MouseUpDelegate != null)) {
-                this.m_MouseUpDelegate(a, b, c, d);
+                this.m_MouseUpDelegate(Button, Shift, x, y);
             }
         }
 
-        public void MouseMove(short a, short b, int c, int d) {
+        public void MouseMove(short Button, short Shift, int x, int y) {
             if ((this.m_MouseMoveDelegate != null)) {
-                this.m_MouseMoveDelegate(a, b, c, d);
+                this.m_MouseMoveDelegate(Button, Shift, x, y);
             }
         }
 
-        public void MouseDown(short a, short b, int c, int d) {
+        public void MouseDown(short Button, short Shift, int x, int y) {
             if ((this.m_MouseDownDelegate != null)) {
-                this.m_MouseDownDelegate(a, b, c, d);
+                this.m_MouseDownDelegate(Button, Shift, x, y);
             }
         }
 
@@ -120,21 +120,21 @@ namespace MSComctlLib {
         /// Only the first argument is by ref. A change the handler makes to the second one does not
         /// reach the control.
         /// </summary>
-        public void KeyUp(ref short a, short b) {
+        public void KeyUp(ref short KeyCode, short Shift) {
             if ((this.m_KeyUpDelegate != null)) {
-                this.m_KeyUpDelegate(ref a, b);
+                this.m_KeyUpDelegate(ref KeyCode, Shift);
             }
         }
 
-        public void KeyPress(ref short a) {
+        public void KeyPress(ref short KeyAscii) {
             if ((this.m_KeyPressDelegate != null)) {
-                this.m_KeyPressDelegate(ref a);
+                this.m_KeyPressDelegate(ref KeyAscii);
             }
         }
 
-        public void KeyDown(ref short a, short b) {
+        public void KeyDown(ref short KeyCode, short Shift) {
             if ((this.m_KeyDownDelegate != null)) {
-                this.m_KeyDownDelegate(ref a, b);
+                this.m_KeyDownDelegate(ref KeyCode, Shift);
             }
         }
 

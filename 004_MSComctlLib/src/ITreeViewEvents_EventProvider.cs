@@ -102,12 +102,10 @@ internal sealed partial class ITreeViewEvents_EventProvider : ITreeViewEvents_Ev
 			// m_aEventSinkHelpers is null before the first add and again after the last remove, so
 			// this line needs at least one registered handler.
 			int aCount = m_aEventSinkHelpers.Count;
-			// aCookie here is a position in m_aEventSinkHelpers, not an Advise cookie; the Advise
-			// cookie is m_dwCookie.
-			for (int aCookie = 0; aCookie<aCount; aCookie++)
+			for (int aIndex = 0; aIndex<aCount; aIndex++)
 			{
 				ITreeViewEvents_SinkHelper aEventSinkHelper = 
-					(ITreeViewEvents_SinkHelper)m_aEventSinkHelpers[aCookie];
+					(ITreeViewEvents_SinkHelper)m_aEventSinkHelpers[aIndex];
 
 				// Delegate Equals compares target and method, so a separately built but equal
 				// delegate also matches. Helpers registered for other events hold null here and
@@ -117,7 +115,7 @@ internal sealed partial class ITreeViewEvents_EventProvider : ITreeViewEvents_Ev
 				{
 					// The helper leaves the list before Unadvise runs, so if Unadvise throws, the
 					// list no longer holds it.
-					m_aEventSinkHelpers.RemoveAt(aCookie);
+					m_aEventSinkHelpers.RemoveAt(aIndex);
 					m_ConnectionPoint.Unadvise(aEventSinkHelper.m_dwCookie);
 					// aCount is the size before RemoveAt, so 1 means the list is now empty. With
 					// two helpers aCount is 2 and both fields stay set.
@@ -187,15 +185,15 @@ internal sealed partial class ITreeViewEvents_EventProvider : ITreeViewEvents_Ev
 		{
 			if (m_aEventSinkHelpers == null) return;
 			int aCount = m_aEventSinkHelpers.Count;
-			for (int aCookie = 0; aCookie<aCount; aCookie++)
+			for (int aIndex = 0; aIndex<aCount; aIndex++)
 			{
 				ITreeViewEvents_SinkHelper aEventSinkHelper = 
-					(ITreeViewEvents_SinkHelper)m_aEventSinkHelpers[aCookie];
+					(ITreeViewEvents_SinkHelper)m_aEventSinkHelpers[aIndex];
 
 				if (aEventSinkHelper.m_OLEDragOverDelegate != null 
                     && aEventSinkHelper.m_OLEDragOverDelegate.Equals(aDelegate))
 				{
-					m_aEventSinkHelpers.RemoveAt(aCookie);
+					m_aEventSinkHelpers.RemoveAt(aIndex);
 					m_ConnectionPoint.Unadvise(aEventSinkHelper.m_dwCookie);
 					// Last handler gone, so the connection point and list are dropped and the next
 					// add reconnects.
@@ -258,15 +256,15 @@ internal sealed partial class ITreeViewEvents_EventProvider : ITreeViewEvents_Ev
 		{
 			if (m_aEventSinkHelpers == null) return;
 			int aCount = m_aEventSinkHelpers.Count;
-			for (int aCookie = 0; aCookie<aCount; aCookie++)
+			for (int aIndex = 0; aIndex<aCount; aIndex++)
 			{
 				ITreeViewEvents_SinkHelper aEventSinkHelper = 
-					(ITreeViewEvents_SinkHelper)m_aEventSinkHelpers[aCookie];
+					(ITreeViewEvents_SinkHelper)m_aEventSinkHelpers[aIndex];
 
 				if (aEventSinkHelper.m_OLECompleteDragDelegate != null 
                     && aEventSinkHelper.m_OLECompleteDragDelegate.Equals(aDelegate))
 				{
-					m_aEventSinkHelpers.RemoveAt(aCookie);
+					m_aEventSinkHelpers.RemoveAt(aIndex);
 					m_ConnectionPoint.Unadvise(aEventSinkHelper.m_dwCookie);
 					// The list is empty now, so both fields go null and the next add calls Init.
 					if (aCount == 1)
@@ -328,15 +326,15 @@ internal sealed partial class ITreeViewEvents_EventProvider : ITreeViewEvents_Ev
 		{
 			if (m_aEventSinkHelpers == null) return;
 			int aCount = m_aEventSinkHelpers.Count;
-			for (int aCookie = 0; aCookie<aCount; aCookie++)
+			for (int aIndex = 0; aIndex<aCount; aIndex++)
 			{
 				ITreeViewEvents_SinkHelper aEventSinkHelper = 
-					(ITreeViewEvents_SinkHelper)m_aEventSinkHelpers[aCookie];
+					(ITreeViewEvents_SinkHelper)m_aEventSinkHelpers[aIndex];
 
 				if (aEventSinkHelper.m_OLESetDataDelegate != null 
                     && aEventSinkHelper.m_OLESetDataDelegate.Equals(aDelegate))
 				{
-					m_aEventSinkHelpers.RemoveAt(aCookie);
+					m_aEventSinkHelpers.RemoveAt(aIndex);
 					m_ConnectionPoint.Unadvise(aEventSinkHelper.m_dwCookie);
 					// The list is empty now, so both fields go null and the next add calls Init.
 					if (aCount == 1)
@@ -398,15 +396,15 @@ internal sealed partial class ITreeViewEvents_EventProvider : ITreeViewEvents_Ev
 		{
 			if (m_aEventSinkHelpers == null) return;
 			int aCount = m_aEventSinkHelpers.Count;
-			for (int aCookie = 0; aCookie<aCount; aCookie++)
+			for (int aIndex = 0; aIndex<aCount; aIndex++)
 			{
 				ITreeViewEvents_SinkHelper aEventSinkHelper = 
-					(ITreeViewEvents_SinkHelper)m_aEventSinkHelpers[aCookie];
+					(ITreeViewEvents_SinkHelper)m_aEventSinkHelpers[aIndex];
 
 				if (aEventSinkHelper.m_OLEGiveFeedbackDelegate != null 
                     && aEventSinkHelper.m_OLEGiveFeedbackDelegate.Equals(aDelegate))
 				{
-					m_aEventSinkHelpers.RemoveAt(aCookie);
+					m_aEventSinkHelpers.RemoveAt(aIndex);
 					m_ConnectionPoint.Unadvise(aEventSinkHelper.m_dwCookie);
 					// The list is empty now, so both fields go null and the next add calls Init.
 					if (aCount == 1)
@@ -468,15 +466,15 @@ internal sealed partial class ITreeViewEvents_EventProvider : ITreeViewEvents_Ev
 		{
 			if (m_aEventSinkHelpers == null) return;
 			int aCount = m_aEventSinkHelpers.Count;
-			for (int aCookie = 0; aCookie<aCount; aCookie++)
+			for (int aIndex = 0; aIndex<aCount; aIndex++)
 			{
 				ITreeViewEvents_SinkHelper aEventSinkHelper = 
-					(ITreeViewEvents_SinkHelper)m_aEventSinkHelpers[aCookie];
+					(ITreeViewEvents_SinkHelper)m_aEventSinkHelpers[aIndex];
 
 				if (aEventSinkHelper.m_OLEStartDragDelegate != null 
                     && aEventSinkHelper.m_OLEStartDragDelegate.Equals(aDelegate))
 				{
-					m_aEventSinkHelpers.RemoveAt(aCookie);
+					m_aEventSinkHelpers.RemoveAt(aIndex);
 					m_ConnectionPoint.Unadvise(aEventSinkHelper.m_dwCookie);
 					// The list is empty now, so both fields go null and the next add calls Init.
 					if (aCount == 1)
@@ -538,15 +536,15 @@ internal sealed partial class ITreeViewEvents_EventProvider : ITreeViewEvents_Ev
 		{
 			if (m_aEventSinkHelpers == null) return;
 			int aCount = m_aEventSinkHelpers.Count;
-			for (int aCookie = 0; aCookie<aCount; aCookie++)
+			for (int aIndex = 0; aIndex<aCount; aIndex++)
 			{
 				ITreeViewEvents_SinkHelper aEventSinkHelper = 
-					(ITreeViewEvents_SinkHelper)m_aEventSinkHelpers[aCookie];
+					(ITreeViewEvents_SinkHelper)m_aEventSinkHelpers[aIndex];
 
 				if (aEventSinkHelper.m_NodeCheckDelegate != null 
                     && aEventSinkHelper.m_NodeCheckDelegate.Equals(aDelegate))
 				{
-					m_aEventSinkHelpers.RemoveAt(aCookie);
+					m_aEventSinkHelpers.RemoveAt(aIndex);
 					m_ConnectionPoint.Unadvise(aEventSinkHelper.m_dwCookie);
 					// The list is empty now, so both fields go null and the next add calls Init.
 					if (aCount == 1)
@@ -608,15 +606,15 @@ internal sealed partial class ITreeViewEvents_EventProvider : ITreeViewEvents_Ev
 		{
 			if (m_aEventSinkHelpers == null) return;
 			int aCount = m_aEventSinkHelpers.Count;
-			for (int aCookie = 0; aCookie<aCount; aCookie++)
+			for (int aIndex = 0; aIndex<aCount; aIndex++)
 			{
 				ITreeViewEvents_SinkHelper aEventSinkHelper = 
-					(ITreeViewEvents_SinkHelper)m_aEventSinkHelpers[aCookie];
+					(ITreeViewEvents_SinkHelper)m_aEventSinkHelpers[aIndex];
 
 				if (aEventSinkHelper.m_DblClickDelegate != null 
                     && aEventSinkHelper.m_DblClickDelegate.Equals(aDelegate))
 				{
-					m_aEventSinkHelpers.RemoveAt(aCookie);
+					m_aEventSinkHelpers.RemoveAt(aIndex);
 					m_ConnectionPoint.Unadvise(aEventSinkHelper.m_dwCookie);
 					// The list is empty now, so both fields go null and the next add calls Init.
 					if (aCount == 1)
@@ -678,15 +676,15 @@ internal sealed partial class ITreeViewEvents_EventProvider : ITreeViewEvents_Ev
 		{
 			if (m_aEventSinkHelpers == null) return;
 			int aCount = m_aEventSinkHelpers.Count;
-			for (int aCookie = 0; aCookie<aCount; aCookie++)
+			for (int aIndex = 0; aIndex<aCount; aIndex++)
 			{
 				ITreeViewEvents_SinkHelper aEventSinkHelper = 
-					(ITreeViewEvents_SinkHelper)m_aEventSinkHelpers[aCookie];
+					(ITreeViewEvents_SinkHelper)m_aEventSinkHelpers[aIndex];
 
 				if (aEventSinkHelper.m_ClickDelegate != null 
                     && aEventSinkHelper.m_ClickDelegate.Equals(aDelegate))
 				{
-					m_aEventSinkHelpers.RemoveAt(aCookie);
+					m_aEventSinkHelpers.RemoveAt(aIndex);
 					m_ConnectionPoint.Unadvise(aEventSinkHelper.m_dwCookie);
 					// The list is empty now, so both fields go null and the next add calls Init.
 					if (aCount == 1)
@@ -748,15 +746,15 @@ internal sealed partial class ITreeViewEvents_EventProvider : ITreeViewEvents_Ev
 		{
 			if (m_aEventSinkHelpers == null) return;
 			int aCount = m_aEventSinkHelpers.Count;
-			for (int aCookie = 0; aCookie<aCount; aCookie++)
+			for (int aIndex = 0; aIndex<aCount; aIndex++)
 			{
 				ITreeViewEvents_SinkHelper aEventSinkHelper = 
-					(ITreeViewEvents_SinkHelper)m_aEventSinkHelpers[aCookie];
+					(ITreeViewEvents_SinkHelper)m_aEventSinkHelpers[aIndex];
 
 				if (aEventSinkHelper.m_MouseUpDelegate != null 
                     && aEventSinkHelper.m_MouseUpDelegate.Equals(aDelegate))
 				{
-					m_aEventSinkHelpers.RemoveAt(aCookie);
+					m_aEventSinkHelpers.RemoveAt(aIndex);
 					m_ConnectionPoint.Unadvise(aEventSinkHelper.m_dwCookie);
 					// The list is empty now, so both fields go null and the next add calls Init.
 					if (aCount == 1)
@@ -818,15 +816,15 @@ internal sealed partial class ITreeViewEvents_EventProvider : ITreeViewEvents_Ev
 		{
 			if (m_aEventSinkHelpers == null) return;
 			int aCount = m_aEventSinkHelpers.Count;
-			for (int aCookie = 0; aCookie<aCount; aCookie++)
+			for (int aIndex = 0; aIndex<aCount; aIndex++)
 			{
 				ITreeViewEvents_SinkHelper aEventSinkHelper = 
-					(ITreeViewEvents_SinkHelper)m_aEventSinkHelpers[aCookie];
+					(ITreeViewEvents_SinkHelper)m_aEventSinkHelpers[aIndex];
 
 				if (aEventSinkHelper.m_MouseMoveDelegate != null 
                     && aEventSinkHelper.m_MouseMoveDelegate.Equals(aDelegate))
 				{
-					m_aEventSinkHelpers.RemoveAt(aCookie);
+					m_aEventSinkHelpers.RemoveAt(aIndex);
 					m_ConnectionPoint.Unadvise(aEventSinkHelper.m_dwCookie);
 					// The list is empty now, so both fields go null and the next add calls Init.
 					if (aCount == 1)
@@ -888,15 +886,15 @@ internal sealed partial class ITreeViewEvents_EventProvider : ITreeViewEvents_Ev
 		{
 			if (m_aEventSinkHelpers == null) return;
 			int aCount = m_aEventSinkHelpers.Count;
-			for (int aCookie = 0; aCookie<aCount; aCookie++)
+			for (int aIndex = 0; aIndex<aCount; aIndex++)
 			{
 				ITreeViewEvents_SinkHelper aEventSinkHelper = 
-					(ITreeViewEvents_SinkHelper)m_aEventSinkHelpers[aCookie];
+					(ITreeViewEvents_SinkHelper)m_aEventSinkHelpers[aIndex];
 
 				if (aEventSinkHelper.m_MouseDownDelegate != null 
                     && aEventSinkHelper.m_MouseDownDelegate.Equals(aDelegate))
 				{
-					m_aEventSinkHelpers.RemoveAt(aCookie);
+					m_aEventSinkHelpers.RemoveAt(aIndex);
 					m_ConnectionPoint.Unadvise(aEventSinkHelper.m_dwCookie);
 					// The list is empty now, so both fields go null and the next add calls Init.
 					if (aCount == 1)
@@ -958,15 +956,15 @@ internal sealed partial class ITreeViewEvents_EventProvider : ITreeViewEvents_Ev
 		{
 			if (m_aEventSinkHelpers == null) return;
 			int aCount = m_aEventSinkHelpers.Count;
-			for (int aCookie = 0; aCookie<aCount; aCookie++)
+			for (int aIndex = 0; aIndex<aCount; aIndex++)
 			{
 				ITreeViewEvents_SinkHelper aEventSinkHelper = 
-					(ITreeViewEvents_SinkHelper)m_aEventSinkHelpers[aCookie];
+					(ITreeViewEvents_SinkHelper)m_aEventSinkHelpers[aIndex];
 
 				if (aEventSinkHelper.m_KeyPressDelegate != null 
                     && aEventSinkHelper.m_KeyPressDelegate.Equals(aDelegate))
 				{
-					m_aEventSinkHelpers.RemoveAt(aCookie);
+					m_aEventSinkHelpers.RemoveAt(aIndex);
 					m_ConnectionPoint.Unadvise(aEventSinkHelper.m_dwCookie);
 					// The list is empty now, so both fields go null and the next add calls Init.
 					if (aCount == 1)
@@ -1028,15 +1026,15 @@ internal sealed partial class ITreeViewEvents_EventProvider : ITreeViewEvents_Ev
 		{
 			if (m_aEventSinkHelpers == null) return;
 			int aCount = m_aEventSinkHelpers.Count;
-			for (int aCookie = 0; aCookie<aCount; aCookie++)
+			for (int aIndex = 0; aIndex<aCount; aIndex++)
 			{
 				ITreeViewEvents_SinkHelper aEventSinkHelper = 
-					(ITreeViewEvents_SinkHelper)m_aEventSinkHelpers[aCookie];
+					(ITreeViewEvents_SinkHelper)m_aEventSinkHelpers[aIndex];
 
 				if (aEventSinkHelper.m_KeyUpDelegate != null 
                     && aEventSinkHelper.m_KeyUpDelegate.Equals(aDelegate))
 				{
-					m_aEventSinkHelpers.RemoveAt(aCookie);
+					m_aEventSinkHelpers.RemoveAt(aIndex);
 					m_ConnectionPoint.Unadvise(aEventSinkHelper.m_dwCookie);
 					// The list is empty now, so both fields go null and the next add calls Init.
 					if (aCount == 1)
@@ -1098,15 +1096,15 @@ internal sealed partial class ITreeViewEvents_EventProvider : ITreeViewEvents_Ev
 		{
 			if (m_aEventSinkHelpers == null) return;
 			int aCount = m_aEventSinkHelpers.Count;
-			for (int aCookie = 0; aCookie<aCount; aCookie++)
+			for (int aIndex = 0; aIndex<aCount; aIndex++)
 			{
 				ITreeViewEvents_SinkHelper aEventSinkHelper = 
-					(ITreeViewEvents_SinkHelper)m_aEventSinkHelpers[aCookie];
+					(ITreeViewEvents_SinkHelper)m_aEventSinkHelpers[aIndex];
 
 				if (aEventSinkHelper.m_KeyDownDelegate != null 
                     && aEventSinkHelper.m_KeyDownDelegate.Equals(aDelegate))
 				{
-					m_aEventSinkHelpers.RemoveAt(aCookie);
+					m_aEventSinkHelpers.RemoveAt(aIndex);
 					m_ConnectionPoint.Unadvise(aEventSinkHelper.m_dwCookie);
 					// The list is empty now, so both fields go null and the next add calls Init.
 					if (aCount == 1)
@@ -1168,15 +1166,15 @@ internal sealed partial class ITreeViewEvents_EventProvider : ITreeViewEvents_Ev
 		{
 			if (m_aEventSinkHelpers == null) return;
 			int aCount = m_aEventSinkHelpers.Count;
-			for (int aCookie = 0; aCookie<aCount; aCookie++)
+			for (int aIndex = 0; aIndex<aCount; aIndex++)
 			{
 				ITreeViewEvents_SinkHelper aEventSinkHelper = 
-					(ITreeViewEvents_SinkHelper)m_aEventSinkHelpers[aCookie];
+					(ITreeViewEvents_SinkHelper)m_aEventSinkHelpers[aIndex];
 
 				if (aEventSinkHelper.m_NodeClickDelegate != null 
                     && aEventSinkHelper.m_NodeClickDelegate.Equals(aDelegate))
 				{
-					m_aEventSinkHelpers.RemoveAt(aCookie);
+					m_aEventSinkHelpers.RemoveAt(aIndex);
 					m_ConnectionPoint.Unadvise(aEventSinkHelper.m_dwCookie);
 					// The list is empty now, so both fields go null and the next add calls Init.
 					if (aCount == 1)
@@ -1238,15 +1236,15 @@ internal sealed partial class ITreeViewEvents_EventProvider : ITreeViewEvents_Ev
 		{
 			if (m_aEventSinkHelpers == null) return;
 			int aCount = m_aEventSinkHelpers.Count;
-			for (int aCookie = 0; aCookie<aCount; aCookie++)
+			for (int aIndex = 0; aIndex<aCount; aIndex++)
 			{
 				ITreeViewEvents_SinkHelper aEventSinkHelper = 
-					(ITreeViewEvents_SinkHelper)m_aEventSinkHelpers[aCookie];
+					(ITreeViewEvents_SinkHelper)m_aEventSinkHelpers[aIndex];
 
 				if (aEventSinkHelper.m_ExpandDelegate != null 
                     && aEventSinkHelper.m_ExpandDelegate.Equals(aDelegate))
 				{
-					m_aEventSinkHelpers.RemoveAt(aCookie);
+					m_aEventSinkHelpers.RemoveAt(aIndex);
 					m_ConnectionPoint.Unadvise(aEventSinkHelper.m_dwCookie);
 					// The list is empty now, so both fields go null and the next add calls Init.
 					if (aCount == 1)
@@ -1308,15 +1306,15 @@ internal sealed partial class ITreeViewEvents_EventProvider : ITreeViewEvents_Ev
 		{
 			if (m_aEventSinkHelpers == null) return;
 			int aCount = m_aEventSinkHelpers.Count;
-			for (int aCookie = 0; aCookie<aCount; aCookie++)
+			for (int aIndex = 0; aIndex<aCount; aIndex++)
 			{
 				ITreeViewEvents_SinkHelper aEventSinkHelper = 
-					(ITreeViewEvents_SinkHelper)m_aEventSinkHelpers[aCookie];
+					(ITreeViewEvents_SinkHelper)m_aEventSinkHelpers[aIndex];
 
 				if (aEventSinkHelper.m_CollapseDelegate != null 
                     && aEventSinkHelper.m_CollapseDelegate.Equals(aDelegate))
 				{
-					m_aEventSinkHelpers.RemoveAt(aCookie);
+					m_aEventSinkHelpers.RemoveAt(aIndex);
 					m_ConnectionPoint.Unadvise(aEventSinkHelper.m_dwCookie);
 					// The list is empty now, so both fields go null and the next add calls Init.
 					if (aCount == 1)
@@ -1378,15 +1376,15 @@ internal sealed partial class ITreeViewEvents_EventProvider : ITreeViewEvents_Ev
 		{
 			if (m_aEventSinkHelpers == null) return;
 			int aCount = m_aEventSinkHelpers.Count;
-			for (int aCookie = 0; aCookie<aCount; aCookie++)
+			for (int aIndex = 0; aIndex<aCount; aIndex++)
 			{
 				ITreeViewEvents_SinkHelper aEventSinkHelper = 
-					(ITreeViewEvents_SinkHelper)m_aEventSinkHelpers[aCookie];
+					(ITreeViewEvents_SinkHelper)m_aEventSinkHelpers[aIndex];
 
 				if (aEventSinkHelper.m_AfterLabelEditDelegate != null 
                     && aEventSinkHelper.m_AfterLabelEditDelegate.Equals(aDelegate))
 				{
-					m_aEventSinkHelpers.RemoveAt(aCookie);
+					m_aEventSinkHelpers.RemoveAt(aIndex);
 					m_ConnectionPoint.Unadvise(aEventSinkHelper.m_dwCookie);
 					// The list is empty now, so both fields go null and the next add calls Init.
 					if (aCount == 1)
@@ -1448,15 +1446,15 @@ internal sealed partial class ITreeViewEvents_EventProvider : ITreeViewEvents_Ev
 		{
 			if (m_aEventSinkHelpers == null) return;
 			int aCount = m_aEventSinkHelpers.Count;
-			for (int aCookie = 0; aCookie<aCount; aCookie++)
+			for (int aIndex = 0; aIndex<aCount; aIndex++)
 			{
 				ITreeViewEvents_SinkHelper aEventSinkHelper = 
-					(ITreeViewEvents_SinkHelper)m_aEventSinkHelpers[aCookie];
+					(ITreeViewEvents_SinkHelper)m_aEventSinkHelpers[aIndex];
 
 				if (aEventSinkHelper.m_BeforeLabelEditDelegate != null 
                     && aEventSinkHelper.m_BeforeLabelEditDelegate.Equals(aDelegate))
 				{
-					m_aEventSinkHelpers.RemoveAt(aCookie);
+					m_aEventSinkHelpers.RemoveAt(aIndex);
 					m_ConnectionPoint.Unadvise(aEventSinkHelper.m_dwCookie);
 					// The list is empty now, so both fields go null and the next add calls Init.
 					if (aCount == 1)

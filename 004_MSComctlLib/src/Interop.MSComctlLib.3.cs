@@ -87,8 +87,8 @@ namespace MSComctlLib {
             if (m_OLEGiveFeedbackDelegate != null) m_OLEGiveFeedbackDelegate(ref effect, ref defaultCursors);
         }
 
-        public void OLEStartDrag(ref DataObject data, ref int effect) {
-            if (m_OLEStartDragDelegate != null) m_OLEStartDragDelegate(ref data, ref effect);
+        public void OLEStartDrag(ref DataObject data, ref int allowedEffects) {
+            if (m_OLEStartDragDelegate != null) m_OLEStartDragDelegate(ref data, ref allowedEffects);
         }
 
         public void DblClick() {
@@ -148,10 +148,10 @@ namespace MSComctlLib {
         /// interface, FindConnectionPoint reports an error and no list is created.
         /// </summary>
         private void Init() {
-            UCOMIConnectionPoint tmp;
-            Guid tmp2 = new Guid(new byte[] { 162, 103, 56, 142, 134, 133, 209, 17, 177, 106, 0, 192, 240, 40, 54, 40 });
-            m_ConnectionPointContainer.FindConnectionPoint(ref tmp2, out tmp);
-            m_ConnectionPoint = tmp;
+            UCOMIConnectionPoint connectionPoint;
+            Guid iid = new Guid(new byte[] { 162, 103, 56, 142, 134, 133, 209, 17, 177, 106, 0, 192, 240, 40, 54, 40 });
+            m_ConnectionPointContainer.FindConnectionPoint(ref iid, out connectionPoint);
+            m_ConnectionPoint = connectionPoint;
 
             // Each entry is one sink helper, advised on its own and holding its own cookie.
             m_aEventSinkHelpers = new ArrayList();
@@ -803,8 +803,8 @@ namespace MSComctlLib {
             if (m_OLEGiveFeedbackDelegate != null) m_OLEGiveFeedbackDelegate(ref effect, ref defaultCursors);
         }
 
-        public void OLEStartDrag(ref DataObject data, ref int effect) {
-            if (m_OLEStartDragDelegate != null) m_OLEStartDragDelegate(ref data, ref effect);
+        public void OLEStartDrag(ref DataObject data, ref int allowedEffects) {
+            if (m_OLEStartDragDelegate != null) m_OLEStartDragDelegate(ref data, ref allowedEffects);
         }
 
         /// <summary>

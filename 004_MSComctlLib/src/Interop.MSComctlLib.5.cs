@@ -39,8 +39,8 @@ namespace MSComctlLib
             System.Runtime.InteropServices.UCOMIConnectionPoint ConnectionPoint = null;
             // This GUID selects the image list's event interface, which differs from the tab strip
             // one used with the same kind of lookup.
-            Guid GuardEvent = new Guid("{2C247F22-8591-11D1-B16A-00C0F0283628}");
-            this.m_ConnectionPointContainer.FindConnectionPoint(ref GuardEvent, out ConnectionPoint);
+            Guid IID = new Guid("{2C247F22-8591-11D1-B16A-00C0F0283628}");
+            this.m_ConnectionPointContainer.FindConnectionPoint(ref IID, out ConnectionPoint);
             this.m_ConnectionPoint = (System.Runtime.InteropServices.UCOMIConnectionPoint) ConnectionPoint;
             // Starts an empty sink list alongside the connection point, so the list exists
             // whenever the connection point does.
@@ -1063,11 +1063,11 @@ namespace MSComctlLib
             System.Runtime.InteropServices.UCOMIConnectionPoint ConnectionPoint = null;
             // This GUID names the outgoing event interface whose connection point is requested
             // from the container.
-            Guid GuardEvent = new Guid("{1EFB6595-857C-11D1-B16A-00C0F0283628}");
+            Guid IID = new Guid("{1EFB6595-857C-11D1-B16A-00C0F0283628}");
             // FindConnectionPoint throws a COMException when the container has no connection point
             // for this interface. The throw comes before the fields are assigned, so both stay
             // null.
-            this.m_ConnectionPointContainer.FindConnectionPoint(ref GuardEvent, out ConnectionPoint);
+            this.m_ConnectionPointContainer.FindConnectionPoint(ref IID, out ConnectionPoint);
             this.m_ConnectionPoint = (System.Runtime.InteropServices.UCOMIConnectionPoint) ConnectionPoint;
             this.m_aEventSinkHelpers = new System.Collections.ArrayList();
         }

@@ -31,7 +31,7 @@ namespace MSComctlLib {
             System.Runtime.InteropServices.UCOMIConnectionPoint pCPT = null;
             // The 16 bytes are in the layout the Guid(byte[]) constructor expects, with the first
             // three fields little-endian.
-            System.Guid _fref_IIDSource = new System.Guid(new byte[] {
+            System.Guid iidSource = new System.Guid(new byte[] {
                         ((byte)(229)), 
                         ((byte)(63)), 
                         ((byte)(131)), 
@@ -50,7 +50,7 @@ namespace MSComctlLib {
                         ((byte)(40))});
             // If the container has no point for this IID, the interop call throws before either
             // field is assigned, and the provider stays unconnected.
-            m_ConnectionPointContainer.FindConnectionPoint(ref _fref_IIDSource, out pCPT);
+            m_ConnectionPointContainer.FindConnectionPoint(ref iidSource, out pCPT);
             this.m_ConnectionPoint = ((System.Runtime.InteropServices.UCOMIConnectionPoint)(pCPT));
             // Each new connection point gets a fresh list, so every cookie in the list belongs to
             // the current point.

@@ -71,12 +71,12 @@ namespace MSComctlLib
 			{
 				if (m_aEventSinkHelpers == null) return;
 				int aUBnd = m_aEventSinkHelpers.Count;
-				int aCount;
+				int aIndex;
 				// The bound is fixed before the loop while RemoveAt shrinks the list. This only
 				// works because the loop breaks right after the single removal.
-				for(aCount=0;aCount<aUBnd;aCount=aCount+1)
+				for(aIndex=0;aIndex<aUBnd;aIndex=aIndex+1)
 				{
-					ListViewEvents_SinkHelper aSink = (ListViewEvents_SinkHelper)m_aEventSinkHelpers[aCount];
+					ListViewEvents_SinkHelper aSink = (ListViewEvents_SinkHelper)m_aEventSinkHelpers[aIndex];
 					// Each sink holds only the delegate of the event it was added for, so the null
 					// test skips sinks of other events. Delegate == compares target and method,
 					// and only the first match is removed, so a handler added twice needs two
@@ -85,7 +85,7 @@ namespace MSComctlLib
 					{
 						// The sink leaves the list before Unadvise, so it is gone from the list
 						// even if Unadvise throws.
-						m_aEventSinkHelpers.RemoveAt(aCount);
+						m_aEventSinkHelpers.RemoveAt(aIndex);
 						m_ConnectionPoint.Unadvise(aSink.m_dwCookie);
 						// aUBnd was read before RemoveAt, so 1 means the sink just removed was the
 						// last one. Clearing both fields makes the next add call Init again for a
@@ -127,13 +127,13 @@ namespace MSComctlLib
 			{
 				if (m_aEventSinkHelpers == null) return;
 				int aUBnd = m_aEventSinkHelpers.Count;
-				int aCount;
-				for(aCount=0;aCount<aUBnd;aCount=aCount+1)
+				int aIndex;
+				for(aIndex=0;aIndex<aUBnd;aIndex=aIndex+1)
 				{
-					ListViewEvents_SinkHelper aSink = (ListViewEvents_SinkHelper)m_aEventSinkHelpers[aCount];
+					ListViewEvents_SinkHelper aSink = (ListViewEvents_SinkHelper)m_aEventSinkHelpers[aIndex];
 					if (((aSink.m_OLEDragDropDelegate!=null)&&(aSink.m_OLEDragDropDelegate==value)))
 					{
-						m_aEventSinkHelpers.RemoveAt(aCount);
+						m_aEventSinkHelpers.RemoveAt(aIndex);
 						m_ConnectionPoint.Unadvise(aSink.m_dwCookie);
 						if (aUBnd==1)
 						{
@@ -172,13 +172,13 @@ namespace MSComctlLib
 			{
 				if (m_aEventSinkHelpers == null) return;
 				int aUBnd = m_aEventSinkHelpers.Count;
-				int aCount;
-				for(aCount=0;aCount<aUBnd;aCount=aCount+1)
+				int aIndex;
+				for(aIndex=0;aIndex<aUBnd;aIndex=aIndex+1)
 				{
-					ListViewEvents_SinkHelper aSink = (ListViewEvents_SinkHelper)m_aEventSinkHelpers[aCount];
+					ListViewEvents_SinkHelper aSink = (ListViewEvents_SinkHelper)m_aEventSinkHelpers[aIndex];
 					if (((aSink.m_OLEDragOverDelegate!=null)&&(aSink.m_OLEDragOverDelegate==value)))
 					{
-						m_aEventSinkHelpers.RemoveAt(aCount);
+						m_aEventSinkHelpers.RemoveAt(aIndex);
 						m_ConnectionPoint.Unadvise(aSink.m_dwCookie);
 						if (aUBnd==1)
 						{
@@ -217,13 +217,13 @@ namespace MSComctlLib
 			{
 				if (m_aEventSinkHelpers == null) return;
 				int aUBnd = m_aEventSinkHelpers.Count;
-				int aCount;
-				for(aCount=0;aCount<aUBnd;aCount=aCount+1)
+				int aIndex;
+				for(aIndex=0;aIndex<aUBnd;aIndex=aIndex+1)
 				{
-					ListViewEvents_SinkHelper aSink = (ListViewEvents_SinkHelper)m_aEventSinkHelpers[aCount];
+					ListViewEvents_SinkHelper aSink = (ListViewEvents_SinkHelper)m_aEventSinkHelpers[aIndex];
 					if (((aSink.m_OLECompleteDragDelegate!=null)&&(aSink.m_OLECompleteDragDelegate==value)))
 					{
-						m_aEventSinkHelpers.RemoveAt(aCount);
+						m_aEventSinkHelpers.RemoveAt(aIndex);
 						m_ConnectionPoint.Unadvise(aSink.m_dwCookie);
 						if (aUBnd==1)
 						{
@@ -262,13 +262,13 @@ namespace MSComctlLib
 			{
 				if (m_aEventSinkHelpers == null) return;
 				int aUBnd = m_aEventSinkHelpers.Count;
-				int aCount;
-				for(aCount=0;aCount<aUBnd;aCount=aCount+1)
+				int aIndex;
+				for(aIndex=0;aIndex<aUBnd;aIndex=aIndex+1)
 				{
-					ListViewEvents_SinkHelper aSink = (ListViewEvents_SinkHelper)m_aEventSinkHelpers[aCount];
+					ListViewEvents_SinkHelper aSink = (ListViewEvents_SinkHelper)m_aEventSinkHelpers[aIndex];
 					if (((aSink.m_OLESetDataDelegate!=null)&&(aSink.m_OLESetDataDelegate==value)))
 					{
-						m_aEventSinkHelpers.RemoveAt(aCount);
+						m_aEventSinkHelpers.RemoveAt(aIndex);
 						m_ConnectionPoint.Unadvise(aSink.m_dwCookie);
 						if (aUBnd==1)
 						{
@@ -307,13 +307,13 @@ namespace MSComctlLib
 			{
 				if (m_aEventSinkHelpers == null) return;
 				int aUBnd = m_aEventSinkHelpers.Count;
-				int aCount;
-				for(aCount=0;aCount<aUBnd;aCount=aCount+1)
+				int aIndex;
+				for(aIndex=0;aIndex<aUBnd;aIndex=aIndex+1)
 				{
-					ListViewEvents_SinkHelper aSink = (ListViewEvents_SinkHelper)m_aEventSinkHelpers[aCount];
+					ListViewEvents_SinkHelper aSink = (ListViewEvents_SinkHelper)m_aEventSinkHelpers[aIndex];
 					if (((aSink.m_OLEGiveFeedbackDelegate!=null)&&(aSink.m_OLEGiveFeedbackDelegate==value)))
 					{
-						m_aEventSinkHelpers.RemoveAt(aCount);
+						m_aEventSinkHelpers.RemoveAt(aIndex);
 						m_ConnectionPoint.Unadvise(aSink.m_dwCookie);
 						if (aUBnd==1)
 						{
@@ -352,13 +352,13 @@ namespace MSComctlLib
 			{
 				if (m_aEventSinkHelpers == null) return;
 				int aUBnd = m_aEventSinkHelpers.Count;
-				int aCount;
-				for(aCount=0;aCount<aUBnd;aCount=aCount+1)
+				int aIndex;
+				for(aIndex=0;aIndex<aUBnd;aIndex=aIndex+1)
 				{
-					ListViewEvents_SinkHelper aSink = (ListViewEvents_SinkHelper)m_aEventSinkHelpers[aCount];
+					ListViewEvents_SinkHelper aSink = (ListViewEvents_SinkHelper)m_aEventSinkHelpers[aIndex];
 					if (((aSink.m_OLEStartDragDelegate!=null)&&(aSink.m_OLEStartDragDelegate==value)))
 					{
-						m_aEventSinkHelpers.RemoveAt(aCount);
+						m_aEventSinkHelpers.RemoveAt(aIndex);
 						m_ConnectionPoint.Unadvise(aSink.m_dwCookie);
 						if (aUBnd==1)
 						{
@@ -397,13 +397,13 @@ namespace MSComctlLib
 			{
 				if (m_aEventSinkHelpers == null) return;
 				int aUBnd = m_aEventSinkHelpers.Count;
-				int aCount;
-				for(aCount=0;aCount<aUBnd;aCount=aCount+1)
+				int aIndex;
+				for(aIndex=0;aIndex<aUBnd;aIndex=aIndex+1)
 				{
-					ListViewEvents_SinkHelper aSink = (ListViewEvents_SinkHelper)m_aEventSinkHelpers[aCount];
+					ListViewEvents_SinkHelper aSink = (ListViewEvents_SinkHelper)m_aEventSinkHelpers[aIndex];
 					if (((aSink.m_DblClickDelegate!=null)&&(aSink.m_DblClickDelegate==value)))
 					{
-						m_aEventSinkHelpers.RemoveAt(aCount);
+						m_aEventSinkHelpers.RemoveAt(aIndex);
 						m_ConnectionPoint.Unadvise(aSink.m_dwCookie);
 						if (aUBnd==1)
 						{
@@ -442,13 +442,13 @@ namespace MSComctlLib
 			{
 				if (m_aEventSinkHelpers == null) return;
 				int aUBnd = m_aEventSinkHelpers.Count;
-				int aCount;
-				for(aCount=0;aCount<aUBnd;aCount=aCount+1)
+				int aIndex;
+				for(aIndex=0;aIndex<aUBnd;aIndex=aIndex+1)
 				{
-					ListViewEvents_SinkHelper aSink = (ListViewEvents_SinkHelper)m_aEventSinkHelpers[aCount];
+					ListViewEvents_SinkHelper aSink = (ListViewEvents_SinkHelper)m_aEventSinkHelpers[aIndex];
 					if (((aSink.m_ClickDelegate!=null)&&(aSink.m_ClickDelegate==value)))
 					{
-						m_aEventSinkHelpers.RemoveAt(aCount);
+						m_aEventSinkHelpers.RemoveAt(aIndex);
 						m_ConnectionPoint.Unadvise(aSink.m_dwCookie);
 						if (aUBnd==1)
 						{
@@ -487,13 +487,13 @@ namespace MSComctlLib
 			{
 				if (m_aEventSinkHelpers == null) return;
 				int aUBnd = m_aEventSinkHelpers.Count;
-				int aCount;
-				for(aCount=0;aCount<aUBnd;aCount=aCount+1)
+				int aIndex;
+				for(aIndex=0;aIndex<aUBnd;aIndex=aIndex+1)
 				{
-					ListViewEvents_SinkHelper aSink = (ListViewEvents_SinkHelper)m_aEventSinkHelpers[aCount];
+					ListViewEvents_SinkHelper aSink = (ListViewEvents_SinkHelper)m_aEventSinkHelpers[aIndex];
 					if (((aSink.m_MouseUpDelegate!=null)&&(aSink.m_MouseUpDelegate==value)))
 					{
-						m_aEventSinkHelpers.RemoveAt(aCount);
+						m_aEventSinkHelpers.RemoveAt(aIndex);
 						m_ConnectionPoint.Unadvise(aSink.m_dwCookie);
 						if (aUBnd==1)
 						{
@@ -532,13 +532,13 @@ namespace MSComctlLib
 			{
 				if (m_aEventSinkHelpers == null) return;
 				int aUBnd = m_aEventSinkHelpers.Count;
-				int aCount;
-				for(aCount=0;aCount<aUBnd;aCount=aCount+1)
+				int aIndex;
+				for(aIndex=0;aIndex<aUBnd;aIndex=aIndex+1)
 				{
-					ListViewEvents_SinkHelper aSink = (ListViewEvents_SinkHelper)m_aEventSinkHelpers[aCount];
+					ListViewEvents_SinkHelper aSink = (ListViewEvents_SinkHelper)m_aEventSinkHelpers[aIndex];
 					if (((aSink.m_MouseMoveDelegate!=null)&&(aSink.m_MouseMoveDelegate==value)))
 					{
-						m_aEventSinkHelpers.RemoveAt(aCount);
+						m_aEventSinkHelpers.RemoveAt(aIndex);
 						m_ConnectionPoint.Unadvise(aSink.m_dwCookie);
 						if (aUBnd==1)
 						{
@@ -577,13 +577,13 @@ namespace MSComctlLib
 			{
 				if (m_aEventSinkHelpers == null) return;
 				int aUBnd = m_aEventSinkHelpers.Count;
-				int aCount;
-				for(aCount=0;aCount<aUBnd;aCount=aCount+1)
+				int aIndex;
+				for(aIndex=0;aIndex<aUBnd;aIndex=aIndex+1)
 				{
-					ListViewEvents_SinkHelper aSink = (ListViewEvents_SinkHelper)m_aEventSinkHelpers[aCount];
+					ListViewEvents_SinkHelper aSink = (ListViewEvents_SinkHelper)m_aEventSinkHelpers[aIndex];
 					if (((aSink.m_MouseDownDelegate!=null)&&(aSink.m_MouseDownDelegate==value)))
 					{
-						m_aEventSinkHelpers.RemoveAt(aCount);
+						m_aEventSinkHelpers.RemoveAt(aIndex);
 						m_ConnectionPoint.Unadvise(aSink.m_dwCookie);
 						if (aUBnd==1)
 						{
@@ -622,13 +622,13 @@ namespace MSComctlLib
 			{
 				if (m_aEventSinkHelpers == null) return;
 				int aUBnd = m_aEventSinkHelpers.Count;
-				int aCount;
-				for(aCount=0;aCount<aUBnd;aCount=aCount+1)
+				int aIndex;
+				for(aIndex=0;aIndex<aUBnd;aIndex=aIndex+1)
 				{
-					ListViewEvents_SinkHelper aSink = (ListViewEvents_SinkHelper)m_aEventSinkHelpers[aCount];
+					ListViewEvents_SinkHelper aSink = (ListViewEvents_SinkHelper)m_aEventSinkHelpers[aIndex];
 					if (((aSink.m_KeyPressDelegate!=null)&&(aSink.m_KeyPressDelegate==value)))
 					{
-						m_aEventSinkHelpers.RemoveAt(aCount);
+						m_aEventSinkHelpers.RemoveAt(aIndex);
 						m_ConnectionPoint.Unadvise(aSink.m_dwCookie);
 						if (aUBnd==1)
 						{
@@ -667,13 +667,13 @@ namespace MSComctlLib
 			{
 				if (m_aEventSinkHelpers == null) return;
 				int aUBnd = m_aEventSinkHelpers.Count;
-				int aCount;
-				for(aCount=0;aCount<aUBnd;aCount=aCount+1)
+				int aIndex;
+				for(aIndex=0;aIndex<aUBnd;aIndex=aIndex+1)
 				{
-					ListViewEvents_SinkHelper aSink = (ListViewEvents_SinkHelper)m_aEventSinkHelpers[aCount];
+					ListViewEvents_SinkHelper aSink = (ListViewEvents_SinkHelper)m_aEventSinkHelpers[aIndex];
 					if (((aSink.m_KeyUpDelegate!=null)&&(aSink.m_KeyUpDelegate==value)))
 					{
-						m_aEventSinkHelpers.RemoveAt(aCount);
+						m_aEventSinkHelpers.RemoveAt(aIndex);
 						m_ConnectionPoint.Unadvise(aSink.m_dwCookie);
 						if (aUBnd==1)
 						{
@@ -712,13 +712,13 @@ namespace MSComctlLib
 			{
 				if (m_aEventSinkHelpers == null) return;
 				int aUBnd = m_aEventSinkHelpers.Count;
-				int aCount;
-				for(aCount=0;aCount<aUBnd;aCount=aCount+1)
+				int aIndex;
+				for(aIndex=0;aIndex<aUBnd;aIndex=aIndex+1)
 				{
-					ListViewEvents_SinkHelper aSink = (ListViewEvents_SinkHelper)m_aEventSinkHelpers[aCount];
+					ListViewEvents_SinkHelper aSink = (ListViewEvents_SinkHelper)m_aEventSinkHelpers[aIndex];
 					if (((aSink.m_KeyDownDelegate!=null)&&(aSink.m_KeyDownDelegate==value)))
 					{
-						m_aEventSinkHelpers.RemoveAt(aCount);
+						m_aEventSinkHelpers.RemoveAt(aIndex);
 						m_ConnectionPoint.Unadvise(aSink.m_dwCookie);
 						if (aUBnd==1)
 						{
@@ -757,13 +757,13 @@ namespace MSComctlLib
 			{
 				if (m_aEventSinkHelpers == null) return;
 				int aUBnd = m_aEventSinkHelpers.Count;
-				int aCount;
-				for(aCount=0;aCount<aUBnd;aCount=aCount+1)
+				int aIndex;
+				for(aIndex=0;aIndex<aUBnd;aIndex=aIndex+1)
 				{
-					ListViewEvents_SinkHelper aSink = (ListViewEvents_SinkHelper)m_aEventSinkHelpers[aCount];
+					ListViewEvents_SinkHelper aSink = (ListViewEvents_SinkHelper)m_aEventSinkHelpers[aIndex];
 					if (((aSink.m_ItemClickDelegate!=null)&&(aSink.m_ItemClickDelegate==value)))
 					{
-						m_aEventSinkHelpers.RemoveAt(aCount);
+						m_aEventSinkHelpers.RemoveAt(aIndex);
 						m_ConnectionPoint.Unadvise(aSink.m_dwCookie);
 						if (aUBnd==1)
 						{
@@ -802,13 +802,13 @@ namespace MSComctlLib
 			{
 				if (m_aEventSinkHelpers == null) return;
 				int aUBnd = m_aEventSinkHelpers.Count;
-				int aCount;
-				for(aCount=0;aCount<aUBnd;aCount=aCount+1)
+				int aIndex;
+				for(aIndex=0;aIndex<aUBnd;aIndex=aIndex+1)
 				{
-					ListViewEvents_SinkHelper aSink = (ListViewEvents_SinkHelper)m_aEventSinkHelpers[aCount];
+					ListViewEvents_SinkHelper aSink = (ListViewEvents_SinkHelper)m_aEventSinkHelpers[aIndex];
 					if (((aSink.m_ColumnClickDelegate!=null)&&(aSink.m_ColumnClickDelegate==value)))
 					{
-						m_aEventSinkHelpers.RemoveAt(aCount);
+						m_aEventSinkHelpers.RemoveAt(aIndex);
 						m_ConnectionPoint.Unadvise(aSink.m_dwCookie);
 						if (aUBnd==1)
 						{
@@ -847,13 +847,13 @@ namespace MSComctlLib
 			{
 				if (m_aEventSinkHelpers == null) return;
 				int aUBnd = m_aEventSinkHelpers.Count;
-				int aCount;
-				for(aCount=0;aCount<aUBnd;aCount=aCount+1)
+				int aIndex;
+				for(aIndex=0;aIndex<aUBnd;aIndex=aIndex+1)
 				{
-					ListViewEvents_SinkHelper aSink = (ListViewEvents_SinkHelper)m_aEventSinkHelpers[aCount];
+					ListViewEvents_SinkHelper aSink = (ListViewEvents_SinkHelper)m_aEventSinkHelpers[aIndex];
 					if (((aSink.m_AfterLabelEditDelegate!=null)&&(aSink.m_AfterLabelEditDelegate==value)))
 					{
-						m_aEventSinkHelpers.RemoveAt(aCount);
+						m_aEventSinkHelpers.RemoveAt(aIndex);
 						m_ConnectionPoint.Unadvise(aSink.m_dwCookie);
 						if (aUBnd==1)
 						{
@@ -892,13 +892,13 @@ namespace MSComctlLib
 			{
 				if (m_aEventSinkHelpers == null) return;
 				int aUBnd = m_aEventSinkHelpers.Count;
-				int aCount;
-				for(aCount=0;aCount<aUBnd;aCount=aCount+1)
+				int aIndex;
+				for(aIndex=0;aIndex<aUBnd;aIndex=aIndex+1)
 				{
-					ListViewEvents_SinkHelper aSink = (ListViewEvents_SinkHelper)m_aEventSinkHelpers[aCount];
+					ListViewEvents_SinkHelper aSink = (ListViewEvents_SinkHelper)m_aEventSinkHelpers[aIndex];
 					if (((aSink.m_BeforeLabelEditDelegate!=null)&&(aSink.m_BeforeLabelEditDelegate==value)))
 					{
-						m_aEventSinkHelpers.RemoveAt(aCount);
+						m_aEventSinkHelpers.RemoveAt(aIndex);
 						m_ConnectionPoint.Unadvise(aSink.m_dwCookie);
 						if (aUBnd==1)
 						{
