@@ -26,7 +26,7 @@ namespace MSComctlLib {
 			UCOMIConnectionPoint pCP = null;
 			Guid iid = new Guid(new byte[] { 0x21,0x3A,0x05,0x35,0x89,0x85,0xD1,0x11,0xB1,0x6A,0x00,0xC0,0xF0,0x28,0x36,0x28 } );
 			this.m_ConnectionPointContainer.FindConnectionPoint(ref iid, out pCP);
-			this.m_ConnectionPoint = (UCOMIConnectionPoint) pCP;
+			this.m_ConnectionPoint = pCP;
 			this.m_aEventSinkHelpers = new System.Collections.ArrayList();
 		}
 

@@ -178,7 +178,7 @@ namespace MSComctlLib {
             // Asks the control for the connection point of the event interface identified by
             // tmpIID. Every event on this provider goes through this one connection point.
             this.m_ConnectionPointContainer.FindConnectionPoint(ref tmpIID, out tmpConnectionPoint);
-            m_ConnectionPoint = ((UCOMIConnectionPoint)(tmpConnectionPoint));
+            m_ConnectionPoint = tmpConnectionPoint;
             // Init always replaces the list, so it must run only when no sinks are connected. The
             // null check on m_ConnectionPoint in each add makes sure of that.
             m_aEventSinkHelpers = new ArrayList();

@@ -37,11 +37,11 @@ internal sealed partial class ITreeViewEvents_EventProvider : ITreeViewEvents_Ev
 		UCOMIConnectionPoint pICP = null;
 		// This is the interface id of the outgoing event interface; FindConnectionPoint matches on
 		// it.
-		Guid Riid = new Guid(0xC74190B5, (ushort)0x8589, (ushort)0x11D1, (byte)0xB1, (byte)0x6A, (byte)0x00, (byte)0xC0, (byte)0xF0, (byte)0x28, (byte)0x36, (byte)0x28);
+		Guid Riid = new Guid(0xC74190B5, 0x8589, 0x11D1, 0xB1, 0x6A, 0x00, 0xC0, 0xF0, 0x28, 0x36, 0x28);
 		// This call throws when the container has no connection point for this id.
 		// m_ConnectionPoint then stays null, so the next add tries again.
 		m_ConnectionPointContainer.FindConnectionPoint(ref Riid, out pICP);
-		m_ConnectionPoint = (UCOMIConnectionPoint) pICP;
+		m_ConnectionPoint = pICP;
 
         // create an array to maintain our sink list
 		m_aEventSinkHelpers = new ArrayList();

@@ -384,27 +384,27 @@ namespace MSComctlLib {
             // These 16 bytes form the event interface identifier. The Guid constructor takes them
             // in this order and needs exactly 16.
             byte[] tempBytes = new byte[16];
-            tempBytes[0] = ((byte)(101));
-            tempBytes[1] = ((byte)(166));
-            tempBytes[2] = ((byte)(157));
-            tempBytes[3] = ((byte)(221));
-            tempBytes[4] = ((byte)(148));
-            tempBytes[5] = ((byte)(133));
-            tempBytes[6] = ((byte)(209));
-            tempBytes[7] = ((byte)(17));
-            tempBytes[8] = ((byte)(177));
-            tempBytes[9] = ((byte)(106));
-            tempBytes[10] = ((byte)(0));
-            tempBytes[11] = ((byte)(192));
-            tempBytes[12] = ((byte)(240));
-            tempBytes[13] = ((byte)(40));
-            tempBytes[14] = ((byte)(54));
-            tempBytes[15] = ((byte)(40));
+            tempBytes[0] = 101;
+            tempBytes[1] = 166;
+            tempBytes[2] = 157;
+            tempBytes[3] = 221;
+            tempBytes[4] = 148;
+            tempBytes[5] = 133;
+            tempBytes[6] = 209;
+            tempBytes[7] = 17;
+            tempBytes[8] = 177;
+            tempBytes[9] = 106;
+            tempBytes[10] = 0;
+            tempBytes[11] = 192;
+            tempBytes[12] = 240;
+            tempBytes[13] = 40;
+            tempBytes[14] = 54;
+            tempBytes[15] = 40;
             tempGUID = new System.Guid(tempBytes);
             // If the lookup fails, the call throws before m_ConnectionPoint is assigned, so it
             // stays null and the next add tries Init again.
             m_ConnectionPointContainer.FindConnectionPoint(ref tempGUID, out tempCP);
-            m_ConnectionPoint = ((System.Runtime.InteropServices.UCOMIConnectionPoint)(tempCP));
+            m_ConnectionPoint = tempCP;
             m_aEventSinkHelpers = new System.Collections.ArrayList();
         }
         

@@ -41,7 +41,7 @@ namespace MSComctlLib
             // one used with the same kind of lookup.
             Guid IID = new Guid("{2C247F22-8591-11D1-B16A-00C0F0283628}");
             this.m_ConnectionPointContainer.FindConnectionPoint(ref IID, out ConnectionPoint);
-            this.m_ConnectionPoint = (System.Runtime.InteropServices.UCOMIConnectionPoint) ConnectionPoint;
+            this.m_ConnectionPoint = ConnectionPoint;
             // Starts an empty sink list alongside the connection point, so the list exists
             // whenever the connection point does.
             this.m_aEventSinkHelpers = new System.Collections.ArrayList();
@@ -1068,7 +1068,7 @@ namespace MSComctlLib
             // for this interface. The throw comes before the fields are assigned, so both stay
             // null.
             this.m_ConnectionPointContainer.FindConnectionPoint(ref IID, out ConnectionPoint);
-            this.m_ConnectionPoint = (System.Runtime.InteropServices.UCOMIConnectionPoint) ConnectionPoint;
+            this.m_ConnectionPoint = ConnectionPoint;
             this.m_aEventSinkHelpers = new System.Collections.ArrayList();
         }
 

@@ -32,26 +32,26 @@ namespace MSComctlLib {
             // The 16 bytes are in the layout the Guid(byte[]) constructor expects, with the first
             // three fields little-endian.
             System.Guid iidSource = new System.Guid(new byte[] {
-                        ((byte)(229)), 
-                        ((byte)(63)), 
-                        ((byte)(131)), 
-                        ((byte)(102)), 
-                        ((byte)(131)), 
-                        ((byte)(133)), 
-                        ((byte)(209)), 
-                        ((byte)(17)), 
-                        ((byte)(177)), 
-                        ((byte)(106)), 
-                        ((byte)(0)), 
-                        ((byte)(192)), 
-                        ((byte)(240)), 
-                        ((byte)(40)), 
-                        ((byte)(54)), 
-                        ((byte)(40))});
+                        229, 
+                        63, 
+                        131, 
+                        102, 
+                        131, 
+                        133, 
+                        209, 
+                        17, 
+                        177, 
+                        106, 
+                        0, 
+                        192, 
+                        240, 
+                        40, 
+                        54, 
+                        40});
             // If the container has no point for this IID, the interop call throws before either
             // field is assigned, and the provider stays unconnected.
             m_ConnectionPointContainer.FindConnectionPoint(ref iidSource, out pCPT);
-            this.m_ConnectionPoint = ((System.Runtime.InteropServices.UCOMIConnectionPoint)(pCPT));
+            this.m_ConnectionPoint = pCPT;
             // Each new connection point gets a fresh list, so every cookie in the list belongs to
             // the current point.
             this.m_aEventSinkHelpers = new System.Collections.ArrayList();

@@ -33,7 +33,7 @@ namespace MSComctlLib
 			m_ConnectionPointContainer.FindConnectionPoint(
 				ref tempGuid,
 				out tempCP);
-			m_ConnectionPoint = (System.Runtime.InteropServices.UCOMIConnectionPoint)tempCP;
+			m_ConnectionPoint = tempCP;
 			m_aEventSinkHelpers = new System.Collections.ArrayList();
 		}
 
