@@ -22,9 +22,9 @@ namespace MSComctlLib
         public virtual extern void Clear();
         /// <summary>
         /// DispId -4 marks the enumerator; the marshaler adapts IEnumVARIANT to IEnumerator, and
-        /// TypeLibFunc 0x40 hides the member from browsers.
+        /// FHidden hides the member from browsers.
         /// </summary>
-        [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType="System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=1.0.3300.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")] [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(-4), TypeLibFunc((short) 0x40)]
+        [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType="System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=1.0.3300.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")] [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(-4), TypeLibFunc(TypeLibFuncFlags.FHidden)]
         public virtual extern IEnumerator GetEnumerator();
         /// <summary>
         /// Shares DispId 2 with set_Item, since both are accessors of the same Item property; Index

@@ -5,10 +5,10 @@ namespace MSComctlLib
     using System.Runtime.InteropServices;
 
     /// <summary>
-    /// InterfaceType 2 is a dispatch-only source interface, so events arrive through
+    /// InterfaceIsIDispatch makes this a dispatch-only source interface, so events arrive through
     /// IDispatch::Invoke keyed by DispId, and the names here do not affect binding.
     /// </summary>
-    [TypeLibType((short) 0x1010), InterfaceType((short) 2), ComImport, Guid("DD9DA665-8594-11D1-B16A-00C0F0283628")]
+    [TypeLibType((short) 0x1010), InterfaceType(ComInterfaceType.InterfaceIsIDispatch), ComImport, Guid("DD9DA665-8594-11D1-B16A-00C0F0283628")]
     public interface DImageComboEvents
     {
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), PreserveSig, DispId(1)]

@@ -5,13 +5,13 @@ using System.Runtime.InteropServices;
 namespace MSComctlLib;
 
 /// <summary>
-/// Dispatch-only event source interface (InterfaceType 2); the control calls these by dispatch id,
+/// Dispatch-only event source interface (InterfaceIsIDispatch); the control calls these by dispatch id,
 /// so the ids must match and the order of members does not matter.
 /// </summary>
 [ComImport]
-[TypeLibType(4096)]
+[TypeLibType(TypeLibTypeFlags.FDispatchable)]
 [Guid("66833FE5-8583-11D1-B16A-00C0F0283628")]
-[InterfaceType(2)]
+[InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
 public interface IToolbarEvents
 {
 	/// <summary>

@@ -2,7 +2,7 @@ namespace MSComctlLib {
 
 
     /// <summary>
-    /// Event source interface for the list view. Type 2 makes it dispatch-only, so the control
+    /// Event source interface for the list view. InterfaceIsIDispatch makes it dispatch-only, so the control
     /// raises each event by DispId through IDispatch::Invoke. Method order and names do not bind
     /// anything, but each DispId must match the control's type library or that event never reaches
     /// the handler. Flags 4224 (0x1000 | 0x80) mark it dispatchable and non-extensible.
@@ -10,7 +10,7 @@ namespace MSComctlLib {
     [System.Runtime.InteropServices.ComImport()]
     [System.Runtime.InteropServices.TypeLibTypeAttribute(((short)(4224)))]
     [System.Runtime.InteropServices.GuidAttribute("BDD1F04A-858B-11D1-B16A-00C0F0283628")]
-    [System.Runtime.InteropServices.InterfaceTypeAttribute(((short)(2)))]
+    [System.Runtime.InteropServices.InterfaceTypeAttribute(System.Runtime.InteropServices.ComInterfaceType.InterfaceIsIDispatch)]
     public interface ListViewEvents {
         
         /// <summary>
@@ -485,12 +485,12 @@ namespace MSComctlLib {
         public virtual extern void Remove([System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.Struct)] [System.Runtime.InteropServices.InAttribute()] ref object Index);
         
         /// <summary>
-        /// TypeLibFunc 64 is the hidden flag, which keeps the enumerator out of object browsers. It
+        /// FHidden keeps the enumerator out of object browsers. It
         /// does not stop the enumerator from being called.
         /// </summary>
         [System.Runtime.InteropServices.DispIdAttribute(-4)]
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall, MethodCodeType=System.Runtime.CompilerServices.MethodCodeType.Runtime)]
-        [System.Runtime.InteropServices.TypeLibFuncAttribute(((short)(64)))]
+        [System.Runtime.InteropServices.TypeLibFuncAttribute(System.Runtime.InteropServices.TypeLibFuncFlags.FHidden)]
         [return: System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.CustomMarshaler, MarshalType="System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVa" +
             "riantMarshaler, CustomMarshalers, Version=1.0.3300.0, Culture=neutral, PublicKeyTo" +
             "ken=b03f5f7f11d50a3a")]

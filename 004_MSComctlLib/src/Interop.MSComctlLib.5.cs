@@ -1111,7 +1111,7 @@ namespace MSComctlLib
     /// ComImport makes the runtime create the COM object from this CLSID. The class has no managed
     /// body, and its members are forwarded to that object.
     /// </summary>
-    [ComImport, ClassInterface((short)0), DefaultMember("_ObjectDefault"), Guid("66833FEA-8583-11D1-B16A-00C0F0283628")]
+    [ComImport, ClassInterface(ClassInterfaceType.None), DefaultMember("_ObjectDefault"), Guid("66833FEA-8583-11D1-B16A-00C0F0283628")]
     public class ButtonClass : IButton, Button
     {
         /// <summary>

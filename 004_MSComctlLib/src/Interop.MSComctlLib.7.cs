@@ -35,11 +35,11 @@ namespace MSComctlLib
         [DispId(14)]
         void let_SelectedItem([In, MarshalAs(UnmanagedType.Struct)] ref object ppIComboItem);
         /// <summary>
-        /// TypeLibFunc 0x40 hides this member from browsers. DispId -552 is the standard about-box
+        /// FHidden hides this member from browsers. DispId -552 is the standard about-box
         /// member.
         /// </summary>
         [DispId(-552)]
-        [TypeLibFunc(((short)(0x0040)))]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         void AboutBox();
         [DispId(30)]
         [return: MarshalAs(UnmanagedType.Interface)]
@@ -108,16 +108,16 @@ namespace MSComctlLib
     public interface IListView
     {
         /// <summary>
-        /// 0x0400 marks the member non-browsable. It is still callable.
+        /// FNonBrowsable hides the member from browsers. It is still callable.
         /// </summary>
-        [TypeLibFunc(((short)(0x0400)))]
+        [TypeLibFunc(TypeLibFuncFlags.FNonBrowsable)]
         [DispId(3)]
         void let_DropHighlight([In, MarshalAs(UnmanagedType.Struct)] ref object ppIListItem);
         [DispId(6)]
         void let_Icons([MarshalAs(UnmanagedType.IDispatch)] object ppIcons);
         [DispId(10)]
         void let_MouseIcon(stdole.IPictureDisp ppMouseIcon);
-        [TypeLibFunc(((short)(0x0400)))]
+        [TypeLibFunc(TypeLibFuncFlags.FNonBrowsable)]
         [DispId(13)]
         void let_SelectedItem([In, MarshalAs(UnmanagedType.Struct)] ref object ppListItem);
         [DispId(14)]
@@ -132,7 +132,7 @@ namespace MSComctlLib
         [DispId(20)]
         [return: MarshalAs(UnmanagedType.Interface)]
         ListItem GetFirstVisible();
-        [TypeLibFunc(((short)(0x0400)))]
+        [TypeLibFunc(TypeLibFuncFlags.FNonBrowsable)]
         [DispId(21)]
         [return: MarshalAs(UnmanagedType.Interface)]
         ListItem HitTest(float x, float y);
@@ -147,7 +147,7 @@ namespace MSComctlLib
         [DispId(-550)]
         [MethodImpl(MethodImplOptions.PreserveSig)]
         void Refresh();
-        [TypeLibFunc(((short)(0x0040)))]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [DispId(-552)]
         [MethodImpl(MethodImplOptions.PreserveSig)]
         void AboutBox();
@@ -193,7 +193,7 @@ namespace MSComctlLib
         ListItem get_Item([In, MarshalAs(UnmanagedType.Struct)] ref object Index);
         [DispId(5)]
         void Remove([In, MarshalAs(UnmanagedType.Struct)] ref object Index);
-        [TypeLibFunc(((short)(0x0040)))]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [DispId(-4)]
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType="System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=1.0.3300.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
         IEnumerator GetEnumerator();
@@ -224,7 +224,7 @@ namespace MSComctlLib
         ListSubItem get_Item([In, MarshalAs(UnmanagedType.Struct)] ref object Index);
         [DispId(5)]
         void Remove([In, MarshalAs(UnmanagedType.Struct)] ref object Index);
-        [TypeLibFunc(((short)(0x0040)))]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [DispId(-4)]
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType="System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=1.0.3300.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
         IEnumerator GetEnumerator();
@@ -250,7 +250,7 @@ namespace MSComctlLib
         void set_Item([In, MarshalAs(UnmanagedType.Struct)] ref object Index, [MarshalAs(UnmanagedType.Interface)] ListImage Item);
         [DispId(5)]
         void Remove([In, MarshalAs(UnmanagedType.Struct)] ref object Index);
-        [TypeLibFunc(((short)(0x0040)))]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [DispId(-4)]
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType="System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=1.0.3300.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
         IEnumerator GetEnumerator();
@@ -267,7 +267,7 @@ namespace MSComctlLib
         [DispId(6)]
         [return: MarshalAs(UnmanagedType.Interface)]
         stdole.IPictureDisp Overlay([In, MarshalAs(UnmanagedType.Struct)] ref object Key1, [In, MarshalAs(UnmanagedType.Struct)] ref object Key2);
-        [TypeLibFunc(((short)(0x0040)))]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [DispId(-552)]
         void AboutBox();
     }

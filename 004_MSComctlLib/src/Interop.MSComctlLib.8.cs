@@ -3,13 +3,13 @@ using System.Runtime.InteropServices;
 namespace MSComctlLib
 {
     /// <summary>
-    /// The control raises these events through IDispatch (InterfaceType 2 is InterfaceIsIDispatch),
+    /// The control raises these events through IDispatch,
     /// so each handler is matched by its DispId and not by its position or name. Every DispId below
     /// must stay equal to the one in the control's type library, or the event never arrives.
     /// </summary>
     [System.Runtime.InteropServices.TypeLibTypeAttribute(((short)4224))]
     [System.Runtime.InteropServices.GuidAttribute("C74190B5-8589-11D1-B16A-00C0F0283628")]
-    [System.Runtime.InteropServices.InterfaceTypeAttribute(((short)(2)))]
+    [System.Runtime.InteropServices.InterfaceTypeAttribute(System.Runtime.InteropServices.ComInterfaceType.InterfaceIsIDispatch)]
     [System.Runtime.InteropServices.ComImport()]
     public interface ITreeViewEvents
     {
@@ -249,14 +249,14 @@ namespace MSComctlLib
         void Remove([In()] [System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Struct)] object vIndex);
         
         /// <summary>
-        /// DispId -4 is the standard DISPID_NEWENUM, and TypeLibFunc 64 hides the member. The
+        /// DispId -4 is the standard DISPID_NEWENUM, and FHidden hides the member. The
         /// custom marshaler converts the COM IEnumVARIANT into a managed IEnumerator. `new`
         /// replaces IEnumerable.GetEnumerator so this marshalled version is the one used. The
         /// assembly name in MarshalType must resolve exactly, or the call fails when it is made.
         /// </summary>
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall, MethodCodeType=System.Runtime.CompilerServices.MethodCodeType.Runtime)]
         [System.Runtime.InteropServices.DispIdAttribute(-4)]
-        [System.Runtime.InteropServices.TypeLibFuncAttribute(((short)64))] [return: System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.CustomMarshaler, MarshalType="System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=1.0.3300.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
+        [System.Runtime.InteropServices.TypeLibFuncAttribute(System.Runtime.InteropServices.TypeLibFuncFlags.FHidden)] [return: System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.CustomMarshaler, MarshalType="System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=1.0.3300.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
         new System.Collections.IEnumerator GetEnumerator();
     }
     
@@ -331,11 +331,11 @@ namespace MSComctlLib
         public virtual extern void let_SelectedItem([In()] [System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Struct)] ref object ppIComboItem);
         
         /// <summary>
-        /// -552 is the standard DISPID_ABOUTBOX, and TypeLibFunc 64 hides it from browsers.
+        /// -552 is the standard DISPID_ABOUTBOX, and FHidden hides it from browsers.
         /// </summary>
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall, MethodCodeType=System.Runtime.CompilerServices.MethodCodeType.Runtime)]
         [System.Runtime.InteropServices.DispIdAttribute(-552)]
-        [System.Runtime.InteropServices.TypeLibFuncAttribute(((short)64))]
+        [System.Runtime.InteropServices.TypeLibFuncAttribute(System.Runtime.InteropServices.TypeLibFuncFlags.FHidden)]
         public virtual extern void AboutBox();
         
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall, MethodCodeType=System.Runtime.CompilerServices.MethodCodeType.Runtime)]
@@ -395,7 +395,7 @@ namespace MSComctlLib
         
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall, MethodCodeType=System.Runtime.CompilerServices.MethodCodeType.Runtime)]
         [System.Runtime.InteropServices.DispIdAttribute(-552)]
-        [System.Runtime.InteropServices.TypeLibFuncAttribute(((short)64))]
+        [System.Runtime.InteropServices.TypeLibFuncAttribute(System.Runtime.InteropServices.TypeLibFuncFlags.FHidden)]
         public virtual extern void AboutBox();
     }
     

@@ -21,7 +21,7 @@ namespace MSComctlLib
     /// members. Event handlers attached from .NET keep the COM connection alive until they are
     /// detached.
     /// </summary>
-    [ComImport, ClassInterface((short) 0), Guid("BDD1F04B-858B-11D1-B16A-00C0F0283628"), TypeLibType((short) 38), ComSourceInterfaces("MSComctlLib.ListViewEvents\0\0")]
+    [ComImport, ClassInterface(ClassInterfaceType.None), Guid("BDD1F04B-858B-11D1-B16A-00C0F0283628"), TypeLibType((short) 38), ComSourceInterfaces("MSComctlLib.ListViewEvents\0\0")]
     public class ListViewClass : IListView, ListView, ListViewEvents_Event
     {
         public virtual extern event ListViewEvents_ItemCheckEventHandler ItemCheck;
@@ -51,16 +51,16 @@ namespace MSComctlLib
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(-550)]
         public virtual extern void Refresh();
         /// <summary>
-        /// TypeLibFunc 0x40 marks AboutBox as hidden in the type library.
+        /// FHidden marks AboutBox as hidden in the type library.
         /// </summary>
-        [TypeLibFunc((short) 0x40), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(-552)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(-552)]
         public virtual extern void AboutBox();
         /// <summary>
         /// The let_ prefix with SpecialName marks a by-reference property assignment as COM sees
         /// it. The item travels as a VARIANT, so a ListItem has to be boxed into an object variable
         /// first.
         /// </summary>
-        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, TypeLibFunc((short) 0x400), DispId(3)]
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, TypeLibFunc(TypeLibFuncFlags.FNonBrowsable), DispId(3)]
         public virtual extern void let_DropHighlight([In, MarshalAs(UnmanagedType.Struct)] ref object ppIListItem);
         /// <summary>
         /// Image lists are assigned through IDispatch, so any object the control accepts as an
@@ -74,7 +74,7 @@ namespace MSComctlLib
         /// Same VARIANT rule as let_DropHighlight. Passing an item from another ListView is not
         /// something the shown code guards against.
         /// </summary>
-        [DispId(13), TypeLibFunc((short) 0x400), MethodImpl(MethodImplOptions.InternalCall), SpecialName]
+        [DispId(13), TypeLibFunc(TypeLibFuncFlags.FNonBrowsable), MethodImpl(MethodImplOptions.InternalCall), SpecialName]
         public virtual extern void let_SelectedItem([In, MarshalAs(UnmanagedType.Struct)] ref object ppListItem);
         [SpecialName, DispId(14), MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern void let_SmallIcons([In, MarshalAs(UnmanagedType.IDispatch)] object ppImageList);
@@ -92,7 +92,7 @@ namespace MSComctlLib
         /// The coordinates are floats in the control's own scale units, and a point that hits no
         /// item returns null.
         /// </summary>
-        [DispId(0x15), TypeLibFunc((short) 0x400), MethodImpl(MethodImplOptions.InternalCall)]
+        [DispId(0x15), TypeLibFunc(TypeLibFuncFlags.FNonBrowsable), MethodImpl(MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.Interface)]
         public virtual extern ListItem HitTest([In] float x, [In] float y);
         [DispId(0x16), MethodImpl(MethodImplOptions.InternalCall)]
@@ -116,7 +116,7 @@ namespace MSComctlLib
         lvwReport = 3
     }
 
-    [ComImport, Guid("BDD1F04F-858B-11D1-B16A-00C0F0283628"), ClassInterface((short) 0)]
+    [ComImport, Guid("BDD1F04F-858B-11D1-B16A-00C0F0283628"), ClassInterface(ClassInterfaceType.None)]
     public class ListItemClass : IListItem, ListItem
     {
         [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(9)]
@@ -132,7 +132,7 @@ namespace MSComctlLib
         public virtual extern bool EnsureVisible();
     }
 
-    [ComImport, ClassInterface((short) 0), Guid("BDD1F04D-858B-11D1-B16A-00C0F0283628")]
+    [ComImport, ClassInterface(ClassInterfaceType.None), Guid("BDD1F04D-858B-11D1-B16A-00C0F0283628")]
     public class ListItemsClass : IListItems, ListItems, IEnumerable
     {
         [MethodImpl(MethodImplOptions.InternalCall), DispId(3)]
@@ -154,7 +154,7 @@ namespace MSComctlLib
         /// DispId -4 is the standard COM enumerator slot; the custom marshaler wraps the control's
         /// IEnumVARIANT so the collection can be walked with foreach.
         /// </summary>
-        [TypeLibFunc((short) 0x40), DispId(-4), MethodImpl(MethodImplOptions.InternalCall)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden), DispId(-4), MethodImpl(MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType="System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=1.0.3300.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
         public virtual extern IEnumerator GetEnumerator();
         /// <summary>
@@ -170,14 +170,14 @@ namespace MSComctlLib
     /// DefaultMember names the VB default property, so late-bound code that reads the sub-item
     /// without a member name gets that value.
     /// </summary>
-    [ComImport, ClassInterface((short) 0), DefaultMember("Default"), Guid("BDD1F056-858B-11D1-B16A-00C0F0283628")]
+    [ComImport, ClassInterface(ClassInterfaceType.None), DefaultMember("Default"), Guid("BDD1F056-858B-11D1-B16A-00C0F0283628")]
     public class ListSubItemClass : IListSubItem, ListSubItem
     {
         [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(8)]
         public virtual extern void let_Tag([In, MarshalAs(UnmanagedType.Struct)] object pvTag);
     }
 
-    [ComImport, ClassInterface((short) 0), Guid("BDD1F054-858B-11D1-B16A-00C0F0283628")]
+    [ComImport, ClassInterface(ClassInterfaceType.None), Guid("BDD1F054-858B-11D1-B16A-00C0F0283628")]
     public class ListSubItemsClass : IListSubItems, ListSubItems, IEnumerable
     {
         [MethodImpl(MethodImplOptions.InternalCall), DispId(3)]
@@ -187,7 +187,7 @@ namespace MSComctlLib
         [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(4)]
         [return: MarshalAs(UnmanagedType.Interface)]
         public virtual extern ListSubItem get_Item([In, MarshalAs(UnmanagedType.Struct)] ref object Index);
-        [TypeLibFunc((short) 0x40), DispId(-4), MethodImpl(MethodImplOptions.InternalCall)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden), DispId(-4), MethodImpl(MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType="System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=1.0.3300.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
         public virtual extern IEnumerator GetEnumerator();
         /// <summary>
@@ -232,7 +232,7 @@ namespace MSComctlLib
         lvwDescending = 1
     }
 
-    [ComImport, ClassInterface((short) 0), Guid("2C247F25-8591-11D1-B16A-00C0F0283628")]
+    [ComImport, ClassInterface(ClassInterfaceType.None), Guid("2C247F25-8591-11D1-B16A-00C0F0283628")]
     public class ListImagesClass : IImages, ListImages, IEnumerable
     {
         [DispId(3), MethodImpl(MethodImplOptions.InternalCall)]
@@ -248,7 +248,7 @@ namespace MSComctlLib
         public virtual extern void set_Item([In, MarshalAs(UnmanagedType.Struct)] ref object Index, [In, MarshalAs(UnmanagedType.Interface)] ListImage Item);
         [DispId(5), MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern void Remove([In, MarshalAs(UnmanagedType.Struct)] ref object Index);
-        [TypeLibFunc((short) 0x40), DispId(-4), MethodImpl(MethodImplOptions.InternalCall)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden), DispId(-4), MethodImpl(MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType="System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=1.0.3300.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
         public virtual extern IEnumerator GetEnumerator();
         /// <summary>

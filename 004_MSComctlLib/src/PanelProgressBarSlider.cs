@@ -66,7 +66,7 @@ namespace MSComctlLib
         /// lets foreach walk the panels; changing the MarshalType string breaks that enumeration.
         /// </summary>
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType="System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=1.0.3300.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
-        [MethodImpl(MethodImplOptions.InternalCall), DispId(-4), TypeLibFunc((short)0x40)]
+        [MethodImpl(MethodImplOptions.InternalCall), DispId(-4), TypeLibFunc(TypeLibFuncFlags.FHidden)]
         new IEnumerator GetEnumerator();
     }
 
@@ -87,7 +87,7 @@ namespace MSComctlLib
         /// <summary>
         /// The typelib flag on AboutBox marks it as hidden.
         /// </summary>
-        [TypeLibFunc((short) 0x40), MethodImpl(MethodImplOptions.InternalCall), DispId(-552)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden), MethodImpl(MethodImplOptions.InternalCall), DispId(-552)]
         void AboutBox();
         /// <summary>
         /// -550 is the standard OLE DispId for Refresh, the same as on ISlider.
@@ -98,10 +98,10 @@ namespace MSComctlLib
 
 
     /// <summary>
-    /// InterfaceType 2 makes this a dispatch-only source interface, so events are matched by DispId
+    /// InterfaceIsIDispatch makes this a dispatch-only source interface, so events are matched by DispId
     /// alone; method order does not matter but every DispId must match the control's.
     /// </summary>
-    [ComImport, TypeLibType((short) 4224), InterfaceType((short) 2), Guid("35053A21-8589-11D1-B16A-00C0F0283628")]
+    [ComImport, TypeLibType((short) 4224), InterfaceType(ComInterfaceType.InterfaceIsIDispatch), Guid("35053A21-8589-11D1-B16A-00C0F0283628")]
     public interface IProgressBarEvents
     {
         /// <summary>
@@ -206,7 +206,7 @@ namespace MSComctlLib
         /// <summary>
         /// DoClick uses -551, the standard OLE DispId for DoClick, and is hidden like AboutBox.
         /// </summary>
-        [TypeLibFunc((short) 0x40), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(-551)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(-551)]
         void DoClick();
         /// <summary>
         /// OLEDrag has no PreserveSig, so a failure here raises an exception, unlike the
@@ -214,7 +214,7 @@ namespace MSComctlLib
         /// </summary>
         [DispId(0x610), MethodImpl(MethodImplOptions.InternalCall)]
         void OLEDrag();
-        [TypeLibFunc((short) 0x40), DispId(-552), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden), DispId(-552), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         void AboutBox();
     }
 
@@ -223,7 +223,7 @@ namespace MSComctlLib
     /// Source interface for slider events; it has the same mouse and drag events as
     /// IProgressBarEvents plus keyboard, Scroll and Change.
     /// </summary>
-    [ComImport, TypeLibType((short) 0x1000), Guid("F08DF953-8592-11D1-B16A-00C0F0283628"), InterfaceType((short) 2)]
+    [ComImport, TypeLibType(TypeLibTypeFlags.FDispatchable), Guid("F08DF953-8592-11D1-B16A-00C0F0283628"), InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     public interface ISliderEvents
     {
         [DispId(-600), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]

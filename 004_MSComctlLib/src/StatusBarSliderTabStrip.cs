@@ -93,21 +93,21 @@ namespace MSComctlLib {
         void OLEDrag();
         
         /// <summary>
-        /// TypeLibFunc 64 marks AboutBox as hidden in the type library, though it stays callable.
+        /// FHidden marks AboutBox as hidden in the type library, though it stays callable.
         /// </summary>
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [System.Runtime.InteropServices.DispIdAttribute(-552)]
-        [System.Runtime.InteropServices.TypeLibFuncAttribute(((short)(64)))]
+        [System.Runtime.InteropServices.TypeLibFuncAttribute(System.Runtime.InteropServices.TypeLibFuncFlags.FHidden)]
         void AboutBox();
     }
     
     /// <summary>
-    /// InterfaceType 2 marks this as a pure dispinterface. The control calls its members only
+    /// InterfaceIsIDispatch marks this as a pure dispinterface. The control calls its members only
     /// through IDispatch by DispId, so member order here carries no meaning, unlike the dual
     /// interfaces above whose vtable order must match the type library.
     /// </summary>
     [System.Runtime.InteropServices.TypeLibTypeAttribute(((short)(4224)))]
-    [System.Runtime.InteropServices.InterfaceTypeAttribute(((short)(2)))]
+    [System.Runtime.InteropServices.InterfaceTypeAttribute(System.Runtime.InteropServices.ComInterfaceType.InterfaceIsIDispatch)]
     [System.Runtime.InteropServices.GuidAttribute("8E3867A2-8586-11D1-B16A-00C0F0283628")]
     [System.Runtime.InteropServices.ComImport()]
     public interface IStatusBarEvents {
@@ -284,13 +284,13 @@ namespace MSComctlLib {
         void let_ImageList([System.Runtime.InteropServices.In()] [System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.IDispatch)] object ppImageList);
         
         /// <summary>
-        /// The selected item is passed by reference as a VARIANT, marshalled as Struct. TypeLibFunc
-        /// 1024 marks it as the default bind target for this property.
+        /// The selected item is passed by reference as a VARIANT, marshalled as Struct.
+        /// FNonBrowsable hides it from property browsers.
         /// </summary>
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [System.Runtime.InteropServices.DispIdAttribute(15)]
         [System.Runtime.CompilerServices.SpecialName()]
-        [System.Runtime.InteropServices.TypeLibFuncAttribute(((short)(1024)))]
+        [System.Runtime.InteropServices.TypeLibFuncAttribute(System.Runtime.InteropServices.TypeLibFuncFlags.FNonBrowsable)]
         void let_SelectedItem([System.Runtime.InteropServices.In()] [System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Struct)] ref object ppSelectedItem);
         
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
@@ -303,7 +303,7 @@ namespace MSComctlLib {
         
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [System.Runtime.InteropServices.DispIdAttribute(-552)]
-        [System.Runtime.InteropServices.TypeLibFuncAttribute(((short)(64)))]
+        [System.Runtime.InteropServices.TypeLibFuncAttribute(System.Runtime.InteropServices.TypeLibFuncFlags.FHidden)]
         void AboutBox();
         
         /// <summary>
@@ -319,7 +319,7 @@ namespace MSComctlLib {
     /// control sends; member order is free.
     /// </summary>
     [System.Runtime.InteropServices.TypeLibTypeAttribute(((short)(4224)))]
-    [System.Runtime.InteropServices.InterfaceTypeAttribute(((short)(2)))]
+    [System.Runtime.InteropServices.InterfaceTypeAttribute(System.Runtime.InteropServices.ComInterfaceType.InterfaceIsIDispatch)]
     [System.Runtime.InteropServices.GuidAttribute("1EFB6595-857C-11D1-B16A-00C0F0283628")]
     [System.Runtime.InteropServices.ComImport()]
     public interface ITabStripEvents {
