@@ -99,8 +99,6 @@ internal sealed partial class ITreeViewEvents_EventProvider : ITreeViewEvents_Ev
 		try 
 		{
 			if (m_aEventSinkHelpers == null) return;
-			// m_aEventSinkHelpers is null before the first add and again after the last remove, so
-			// this line needs at least one registered handler.
 			int aCount = m_aEventSinkHelpers.Count;
 			for (int aIndex = 0; aIndex<aCount; aIndex++)
 			{

@@ -21,7 +21,6 @@ namespace MSComctlLib
 		/// </summary>
 		private System.Runtime.InteropServices.UCOMIConnectionPoint m_ConnectionPoint;
 
-		// construction
 		private void Init()
 		{
 			// Init runs lazily on the first add, and again after the last handler is removed,
